@@ -1,0 +1,101 @@
+Partial Public Class Table
+    ''' <summary>
+    ''' The computer declares at most one meld per call. Each attempt returns True once it has
+    ''' melded, so the order of these checks decides which meld is taken when several are possible.
+    ''' </summary>
+    Private Sub MakeMeldWinston()
+        Dim Ans As Boolean
+
+        Ans = MeldDixW()
+        If Ans = True Then Exit Sub
+
+        Ans = MoVarsAndStartup.MakeRunW()
+        If Ans = True Then Exit Sub
+
+        Ans = MakeSingleBZW()
+        If Ans = True Then Exit Sub
+
+        Ans = MakeDoublePinW()
+        If Ans = True Then Exit Sub
+
+        ' Marriages are tried in the fixed suit order Diamonds, Clubs, Hearts, Spades. If two
+        ' marriages are available, the one in the earlier suit is melded first.
+        Ans = MakeMarriageW(MoVarsAndStartup.Suits.Diamonds)
+        If Ans = True Then Exit Sub
+
+        Ans = MakeMarriageW(MoVarsAndStartup.Suits.Clubs)
+        If Ans = True Then Exit Sub
+
+        Ans = MakeMarriageW(MoVarsAndStartup.Suits.Hearts)
+        If Ans = True Then Exit Sub
+
+        Ans = MakeMarriageW(MoVarsAndStartup.Suits.Spades)
+        If Ans = True Then Exit Sub
+
+        Ans = HasFourW(MoVarsAndStartup.Ranks.Ace)
+        If Ans = True Then Exit Sub
+
+        Ans = HasFourW(MoVarsAndStartup.Ranks.King)
+        If Ans = True Then Exit Sub
+
+        Ans = HasFourW(MoVarsAndStartup.Ranks.Queen)
+        If Ans = True Then Exit Sub
+
+        Ans = HasFourW(MoVarsAndStartup.Ranks.Jack)
+        If Ans = True Then Exit Sub
+
+    End Sub
+
+    ''' <summary>
+    ''' Scores the finished trick, gives the lead to its winner and lets the winner meld. Does
+    ''' nothing before the game has started.
+    ''' </summary>
+    Private Sub WhoWonTrick()
+        Dim Trickscores As Integer
+
+        If MoVarsAndStartup.GameStarted = False Then Exit Sub
+
+        Trickscores = 0
+        If CheckWinner() = MoVarsAndStartup.WH.HandP Then
+            Trickscores = GetTrickScores()
+            ' ScoreLastTrick(0) holds the player's trick points and (1) the computer's. Each is
+            ' set to 0 again once it has been shown.
+            MoVarsAndStartup.ScoreLastTrick(0) = CInt(Trickscores)
+            MoVarsAndStartup.ShowScoresTricks(MoVarsAndStartup.WH.HandP)
+            MoVarsAndStartup.UpdateStatus(My.Settings.Pname & " won trick with points " & CStr(MoVarsAndStartup.ScoreLastTrick(0)), 1)
+            MoVarsAndStartup.UpdateStatus("========", 1)
+            MoVarsAndStartup.PlayingFirst = MoVarsAndStartup.WH.HandP
+            MoveWinCards(MoVarsAndStartup.WH.HandP)
+            MoVarsAndStartup.ScoreLastTrick(0) = 0
+
+            MoVarsAndStartup.PlayerMelding = True
+
+            'Set up form for melding
+            MeldDeclarations.ShowDialog()
+            ToolStripGenInfo.Text = My.Settings.Pname & " make a Meld or click on 'Cancel and Take Card'."
+            ' ShowDialog is modal. After it closes, this loop keeps the form responsive with
+            ' DoEvents until PlayerMelding becomes False.
+            Do
+                Application.DoEvents()
+            Loop While MoVarsAndStartup.PlayerMelding = True
+
+        Else
+            Trickscores = GetTrickScores()
+            MoVarsAndStartup.ScoreLastTrick(1) = CInt(Trickscores)
+            MoVarsAndStartup.ShowScoresTricks(MoVarsAndStartup.WH.HandR)
+            MoVarsAndStartup.UpdateStatus(My.Settings.Rname & " won trick with points " & CStr(MoVarsAndStartup.ScoreLastTrick(1)), 1)
+            MoVarsAndStartup.UpdateStatus("========", 1)
+            MoVarsAndStartup.PlayingFirst = MoVarsAndStartup.WH.HandR
+            MoveWinCards(MoVarsAndStartup.WH.HandR)
+            MoVarsAndStartup.ScoreLastTrick(1) = 0
+            MoVarsAndStartup.PlayersTurn = False
+            ' The computer makes no meld after the twelfth trick.
+            If MoVarsAndStartup.NumTricks <> 12 Then
+                MoVarsAndStartup.PauseIt()
+                MakeMeldWinston()
+            End If
+        End If
+
+        MoVarsAndStartup.DelayMS = My.Settings.Speed
+    End Sub
+End Class
