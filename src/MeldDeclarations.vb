@@ -82,6 +82,154 @@ Public Class MeldDeclarations
             End If
         End If
     End Function
+
+    ''' <summary>
+    ''' Lays the player's melded cards face up in the meld row from (80, 389), 15 pixels apart, and
+    ''' sorts the rest of the hand.
+    ''' </summary>
+    Private Sub SortMeldP()
+        Dim X As Integer = 80
+        For I As Integer = 1 To 48
+            If Cards(I).Where = WH.HandP And Cards(I).Melded Then
+                TheCards(I).Image = Cards(I).CardImage
+                TheCards(I).Location = New Point(X, 389)
+                TheCards(I).BringToFront()
+                X += 15
+            End If
+        Next
+        PlayCardSound()
+        WhichSortP()
+    End Sub
+
+    ''' <summary>
+    ''' The player's Marriage: the first King and Queen of the suit in the hand that are in no Marriage
+    ''' or Double Pinochle yet, 40 in trumps and 20 otherwise. Returns False, changing nothing, when
+    ''' either card is missing.
+    ''' </summary>
+    Public Function MakeMarriageP(ByVal TheSuit As Suits) As Boolean
+        Dim K, Q, Points As Integer
+        For I As Integer = 1 To 48
+            If Cards(I).Where = WH.HandP And Cards(I).TheSuit = TheSuit And Cards(I).NoMarriage = False And Cards(I).DoubleBZP = False Then
+                If Cards(I).Rank = Ranks.King And K = 0 Then K = I
+                If Cards(I).Rank = Ranks.Queen And Q = 0 Then Q = I
+            End If
+        Next
+        If K = 0 Or Q = 0 Then Return False
+        Cards(K).Melded = True
+        Cards(K).NoMarriage = True
+        Cards(Q).Melded = True
+        Cards(Q).NoMarriage = True
+        SortMeldP()
+        If TheSuit = Trumps Then Points = 40 Else Points = 20
+        ScoreLastMeld(0) = Points
+        ShowScoresMelds(WH.HandP)
+        UpdateStatus(My.Settings.Pname & " melded Marriage for " & Points & " points.", 1)
+        UpdateStatus("========", 1)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Four cards of the rank, one of each suit, not yet in a four: Aces 100, Kings 80, Queens 60 and
+    ''' Jacks 40. Returns False, changing nothing, when a suit is missing.
+    ''' </summary>
+    Public Function HasFourP(ByVal TheValue As Ranks) As Boolean
+        Dim TheFours(3) As Integer
+        For S As Suits = Suits.Diamonds To Suits.Spades
+            For I As Integer = 1 To 48
+                If Cards(I).Where = WH.HandP And Cards(I).Rank = TheValue And Cards(I).TheSuit = S And Cards(I).NoFours = False Then
+                    TheFours(S) = I
+                    Exit For
+                End If
+            Next
+            If TheFours(S) = 0 Then Return False
+        Next
+        For Each I As Integer In TheFours
+            Cards(I).Melded = True
+            Cards(I).NoFours = True
+        Next
+        SortMeldP()
+        Select Case TheValue
+            Case Ranks.Ace
+                ScoreLastMeld(0) = 100
+            Case Ranks.King
+                ScoreLastMeld(0) = 80
+            Case Ranks.Queen
+                ScoreLastMeld(0) = 60
+            Case Ranks.Jack
+                ScoreLastMeld(0) = 40
+        End Select
+        UpdateStatus(My.Settings.Pname & " receives " & ScoreLastMeld(0) & " for 4 " & TheValue.ToString() & "s.", 1)
+        UpdateStatus("========", 1)
+        ShowScoresMelds(WH.HandP)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The player's Sequence: Ace, Ten, King, Queen and Jack of trumps, once a hand, for 150.
+    ''' </summary>
+    Public Function MakeRunP() As Boolean
+        Dim Run() As Integer = FindRun(WH.HandP)
+        For I As Integer = 1 To 48
+            If Cards(I).RunP Then Return False
+        Next
+        If Run Is Nothing Then Return False
+        For Each I As Integer In Run
+            Cards(I).Melded = True
+            Cards(I).RunP = True
+        Next
+        SortMeldP()
+        ScoreLastMeld(0) = 150
+        ShowScoresMelds(WH.HandP)
+        UpdateStatus(My.Settings.Pname & " melded Sequence in Trumps for 150 points.", 1)
+        UpdateStatus("========", 1)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The player's Pinochle, once a hand: a Jack of Diamonds (7 or 8) and a Queen of Spades (41 or
+    ''' 42), both marked SingleBZP, for 40.
+    ''' </summary>
+    Public Function MakeSingleBZP() As Boolean
+        Dim BZ1, BZ2 As Integer
+        If Cards(7).SingleBZP Or Cards(8).SingleBZP Or Cards(41).SingleBZP Or Cards(42).SingleBZP Then Return False
+        If Cards(7).Where = WH.HandP Then BZ1 = 7
+        If Cards(8).Where = WH.HandP Then BZ1 = 8
+        If Cards(41).Where = WH.HandP Then BZ2 = 41
+        If Cards(42).Where = WH.HandP Then BZ2 = 42
+        If BZ1 = 0 Or BZ2 = 0 Then Return False
+        Cards(BZ1).Melded = True
+        Cards(BZ2).Melded = True
+        Cards(BZ1).SingleBZP = True
+        Cards(BZ2).SingleBZP = True
+        SortMeldP()
+        ScoreLastMeld(0) = 40
+        ShowScoresMelds(WH.HandP)
+        UpdateStatus(My.Settings.Pname & " melded Pinochle for 40 points.", 1)
+        UpdateStatus("========", 1)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The player's Double Pinochle: both Jacks of Diamonds and both Queens of Spades, none already in
+    ''' a Double Pinochle, for 300.
+    ''' </summary>
+    Public Function MakeDoubleBZP() As Boolean
+        Dim BZ() As Integer = {7, 8, 41, 42}
+        For Each I As Integer In BZ
+            If Cards(I).Where <> WH.HandP Or Cards(I).DoubleBZP Then Return False
+        Next
+        For Each I As Integer In BZ
+            Cards(I).DoubleBZP = True
+            Cards(I).Melded = True
+            Cards(I).NoPin = True
+        Next
+        SortMeldP()
+        ScoreLastMeld(0) = 300
+        ShowScoresMelds(WH.HandP)
+        UpdateStatus(My.Settings.Pname & " scores 300 for Double Pinochle.", 1)
+        UpdateStatus("========", 1)
+        Return True
+    End Function
     Private Sub CmdDix_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdDix.Click
 
         ' FramDeclare is restored after Close, so any later showing of this instance opens on the

@@ -43,6 +43,114 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Player")>  _
+        Public Property Pname() As String
+            Get
+                Return CType(Me("Pname"),String)
+            End Get
+            Set
+                Me("Pname") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Winston")>  _
+        Public Property Rname() As String
+            Get
+                Return CType(Me("Rname"),String)
+            End Get
+            Set
+                Me("Rname") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("250")>  _
+        Public Property Speed() As Integer
+            Get
+                Return CType(Me("Speed"),Integer)
+            End Get
+            Set
+                Me("Speed") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("True")>  _
+        Public Property Sound() As Boolean
+            Get
+                Return CType(Me("Sound"),Boolean)
+            End Get
+            Set
+                Me("Sound") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("True")>  _
+        Public Property Animation() As Boolean
+            Get
+                Return CType(Me("Animation"),Boolean)
+            End Get
+            Set
+                Me("Animation") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("1200")>  _
+        Public Property TargetScore() As String
+            Get
+                Return CType(Me("TargetScore"),String)
+            End Get
+            Set
+                Me("TargetScore") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+        Public Property NGWP() As Integer
+            Get
+                Return CType(Me("NGWP"),Integer)
+            End Get
+            Set
+                Me("NGWP") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+        Public Property NGWR() As Integer
+            Get
+                Return CType(Me("NGWR"),Integer)
+            End Get
+            Set
+                Me("NGWR") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property Registered() As Boolean
+            Get
+                Return CType(Me("Registered"),Boolean)
+            End Get
+            Set
+                Me("Registered") = value
+            End Set
+        End Property
     End Class
 End Namespace
 

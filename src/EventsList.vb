@@ -1,0 +1,6 @@
+Public Class EventsList
+
+    Private Sub CmdClose_Click(sender As Object, e As EventArgs) Handles CmdClose.Click
+        Me.Close()
+    End Sub
+End Class
