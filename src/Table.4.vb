@@ -186,9 +186,8 @@ Partial Public Class Table
     End Sub
 
     ''' <summary>
-    ''' Returns the index of the computer's lowest card, searching Nine, Jack, Queen, King, Ace in
-    ''' that order and taking the first match by index. Tens are not searched, so a hand holding
-    ''' only Tens gives 0.
+    ''' Returns the index of the computer's lowest card, searching Nine, Jack, Queen, King, Ten, Ace
+    ''' in that order and taking the first match by index. It gives 0 only for an empty hand.
     ''' </summary>
     Private Function LowestCardHandW() As Integer
         Dim I, M, J, Q, K, A, Lp As Integer
@@ -229,6 +228,15 @@ Partial Public Class Table
                 End If
             End If
         Next K
+
+        For Q = 1 To 48
+            If MoVarsAndStartup.Cards(Q).Where = MoVarsAndStartup.WH.HandR Then
+                If MoVarsAndStartup.Cards(Q).Rank = MoVarsAndStartup.Ranks.Ten Then
+                    Lp = Q
+                    Return Lp
+                End If
+            End If
+        Next Q
 
         For A = 1 To 48
             If MoVarsAndStartup.Cards(A).Where = MoVarsAndStartup.WH.HandR Then

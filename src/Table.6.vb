@@ -4,8 +4,8 @@ Partial Public Class Table
 
     ''' <summary>
     ''' Returns the index of the computer's (HandR) lowest card of WhichSuit. It checks ranks in the
-    ''' order Nine, Jack, Queen, King, Ace and takes the first index found at each rank. It returns
-    ''' 0 when the computer holds none of those ranks in the suit.
+    ''' order Nine, Jack, Queen, King, Ten, Ace and takes the first index found at each rank. It
+    ''' returns 0 when the computer holds no card of the suit.
     ''' </summary>
     Private Function LowestCardHandSuitW(ByVal WhichSuit As Suits) As Integer
         Dim Temp As Integer = 0
@@ -47,6 +47,15 @@ Partial Public Class Table
         For LCH3 = 1 To 48
             If Cards(LCH3).Where = WH.HandR And Cards(LCH3).TheSuit = WhichSuit Then
                 If Cards(LCH3).Rank = Ranks.King Then
+                    Temp = LCH3
+                    GoTo VLowestCardHSHand
+                End If
+            End If
+        Next
+        'Then find Tens.
+        For LCH3 = 1 To 48
+            If Cards(LCH3).Where = WH.HandR And Cards(LCH3).TheSuit = WhichSuit Then
+                If Cards(LCH3).Rank = Ranks.Ten Then
                     Temp = LCH3
                     GoTo VLowestCardHSHand
                 End If
