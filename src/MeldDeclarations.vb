@@ -84,10 +84,10 @@ Public Class MeldDeclarations
     End Function
 
     ''' <summary>
-    ''' Lays the player's melded cards face up in the meld row from (80, 389), 15 pixels apart, and
-    ''' sorts the rest of the hand.
+    ''' Lays the player's melded cards face up in the meld row from (80, 389), 15 pixels apart, sorts
+    ''' the rest of the hand, scores the meld's Points to the player and logs Text after the name.
     ''' </summary>
-    Private Sub SortMeldP()
+    Private Sub ScoreMeldP(ByVal Points As Integer, ByVal Text As String)
         Dim X As Integer = 80
         For I As Integer = 1 To 48
             If Cards(I).Where = WH.HandP And Cards(I).Melded Then
@@ -99,6 +99,10 @@ Public Class MeldDeclarations
         Next
         PlayCardSound()
         WhichSortP()
+        ScoreLastMeld(0) = Points
+        ShowScoresMelds(WH.HandP)
+        UpdateStatus(My.Settings.Pname & Text, 1)
+        UpdateStatus("========", 1)
     End Sub
 
     ''' <summary>
@@ -119,12 +123,8 @@ Public Class MeldDeclarations
         Cards(K).NoMarriage = True
         Cards(Q).Melded = True
         Cards(Q).NoMarriage = True
-        SortMeldP()
         If TheSuit = Trumps Then Points = 40 Else Points = 20
-        ScoreLastMeld(0) = Points
-        ShowScoresMelds(WH.HandP)
-        UpdateStatus(My.Settings.Pname & " melded Marriage for " & Points & " points.", 1)
-        UpdateStatus("========", 1)
+        ScoreMeldP(Points, " melded Marriage for " & Points & " points.")
         Return True
     End Function
 
@@ -133,7 +133,7 @@ Public Class MeldDeclarations
     ''' Jacks 40. Returns False, changing nothing, when a suit is missing.
     ''' </summary>
     Public Function HasFourP(ByVal TheValue As Ranks) As Boolean
-        Dim TheFours(3) As Integer
+        Dim TheFours(3), Points As Integer
         For S As Suits = Suits.Diamonds To Suits.Spades
             For I As Integer = 1 To 48
                 If Cards(I).Where = WH.HandP And Cards(I).Rank = TheValue And Cards(I).TheSuit = S And Cards(I).NoFours = False Then
@@ -147,20 +147,17 @@ Public Class MeldDeclarations
             Cards(I).Melded = True
             Cards(I).NoFours = True
         Next
-        SortMeldP()
         Select Case TheValue
             Case Ranks.Ace
-                ScoreLastMeld(0) = 100
+                Points = 100
             Case Ranks.King
-                ScoreLastMeld(0) = 80
+                Points = 80
             Case Ranks.Queen
-                ScoreLastMeld(0) = 60
+                Points = 60
             Case Ranks.Jack
-                ScoreLastMeld(0) = 40
+                Points = 40
         End Select
-        UpdateStatus(My.Settings.Pname & " receives " & ScoreLastMeld(0) & " for 4 " & TheValue.ToString() & "s.", 1)
-        UpdateStatus("========", 1)
-        ShowScoresMelds(WH.HandP)
+        ScoreMeldP(Points, " receives " & Points & " for 4 " & TheValue.ToString() & "s.")
         Return True
     End Function
 
@@ -177,11 +174,7 @@ Public Class MeldDeclarations
             Cards(I).Melded = True
             Cards(I).RunP = True
         Next
-        SortMeldP()
-        ScoreLastMeld(0) = 150
-        ShowScoresMelds(WH.HandP)
-        UpdateStatus(My.Settings.Pname & " melded Sequence in Trumps for 150 points.", 1)
-        UpdateStatus("========", 1)
+        ScoreMeldP(150, " melded Sequence in Trumps for 150 points.")
         Return True
     End Function
 
@@ -201,11 +194,7 @@ Public Class MeldDeclarations
         Cards(BZ2).Melded = True
         Cards(BZ1).SingleBZP = True
         Cards(BZ2).SingleBZP = True
-        SortMeldP()
-        ScoreLastMeld(0) = 40
-        ShowScoresMelds(WH.HandP)
-        UpdateStatus(My.Settings.Pname & " melded Pinochle for 40 points.", 1)
-        UpdateStatus("========", 1)
+        ScoreMeldP(40, " melded Pinochle for 40 points.")
         Return True
     End Function
 
@@ -223,11 +212,7 @@ Public Class MeldDeclarations
             Cards(I).Melded = True
             Cards(I).NoPin = True
         Next
-        SortMeldP()
-        ScoreLastMeld(0) = 300
-        ShowScoresMelds(WH.HandP)
-        UpdateStatus(My.Settings.Pname & " scores 300 for Double Pinochle.", 1)
-        UpdateStatus("========", 1)
+        ScoreMeldP(300, " scores 300 for Double Pinochle.")
         Return True
     End Function
     Private Sub CmdDix_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdDix.Click
