@@ -16,6 +16,8 @@ Friend Module TestSupport
     Private ReadOnly Worker As Thread = StartWorker()
     ' A failure inside a timer's step, shown by OnUi once the body is back.
     Private Failure As ExceptionDispatchInfo
+    ' The timers of the running test, stopped when it ends.
+    Private ReadOnly Timers As New List(Of Windows.Forms.Timer)
 
     Private Function StartWorker() As Thread
         Dim T As New Thread(Sub()
@@ -46,6 +48,10 @@ Friend Module TestSupport
                      Catch Ex As Exception
                          If Failure Is Nothing Then Failure = ExceptionDispatchInfo.Capture(If(TypeOf Ex Is TargetInvocationException, Ex.InnerException, Ex))
                      Finally
+                         For Each T As Windows.Forms.Timer In Timers
+                             T.Dispose()
+                         Next
+                         Timers.Clear()
                          Done.Set()
                      End Try
                  End Sub)
@@ -96,6 +102,7 @@ Friend Module TestSupport
     ''' </summary>
     Friend Function Every(ByVal [Step] As Func(Of Boolean)) As Windows.Forms.Timer
         Dim T As New Windows.Forms.Timer With {.Interval = 20}
+        Timers.Add(T)
         AddHandler T.Tick, Sub()
                                T.Stop()
                                Try
@@ -118,23 +125,135 @@ Friend Module TestSupport
         Return Nothing
     End Function
 
+    Private Function Describe(ByVal Box As Form) As String
+        Return Box.Text & ": " & CStr(Box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Box))
+    End Function
+
+    Private Sub Press(ByVal Box As Form, ByVal ParamArray Choices() As String)
+        For Each Choice As String In Choices
+            For Each C As Control In Box.Controls
+                If TypeOf C Is Button AndAlso C.Text.Replace("&", "") = Choice Then
+                    CType(C, Button).PerformClick()
+                    Return
+                End If
+            Next
+        Next
+    End Sub
+
     ''' <summary>
     ''' Answers the boxes as they open with Choices in turn ("OK", "Yes", "No"), keeping each
     ''' one's caption and message in Seen as "caption: message".
     ''' </summary>
-    Friend Function Answer(ByVal Seen As List(Of String), ByVal ParamArray Choices() As String) As Windows.Forms.Timer
+    Friend Sub Answer(ByVal Seen As List(Of String), ByVal ParamArray Choices() As String)
         Dim Left As New Queue(Of String)(Choices)
         Dim Last As Form = Nothing
-        Return Every(Function()
-                         Dim Box As Form = OpenBox()
-                         If Box Is Nothing OrElse Box Is Last Then Return False
-                         Last = Box
-                         Seen.Add(Box.Text & ": " & CStr(Box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Box)))
-                         Dim Choice As String = Left.Dequeue()
-                         For Each C As Control In Box.Controls
-                             If TypeOf C Is Button AndAlso C.Text.Replace("&", "") = Choice Then CType(C, Button).PerformClick()
-                         Next
-                         Return Left.Count = 0
-                     End Function)
+        Every(Function()
+                  Dim Box As Form = OpenBox()
+                  If Box Is Nothing OrElse Box Is Last Then Return False
+                  Last = Box
+                  Seen.Add(Describe(Box))
+                  Press(Box, Left.Dequeue())
+                  Return Left.Count = 0
+              End Function)
+    End Sub
+
+    ''' <summary>
+    ''' Plays as the player while the program waits: every box is kept in Seen, handed to OnBox and
+    ''' answered Yes or OK, the meld dialog is cancelled, and at the player's turn, with no box open (a
+    ''' modal box keeps the table from clicks), the next card of
+    ''' Clicks is clicked. With no clicks left the game is stopped at that turn, where the program
+    ''' looks whether the game has stopped.
+    ''' </summary>
+    Friend Sub Play(ByVal Seen As List(Of String), ByVal Clicks As Queue(Of Integer), Optional ByVal OnBox As Action(Of String) = Nothing)
+        Dim Last As Form = Nothing
+        Every(Function()
+                  Dim Box As Form = OpenBox()
+                  If Box IsNot Nothing AndAlso Box IsNot Last Then
+                      Last = Box
+                      Seen.Add(Describe(Box))
+                      If OnBox IsNot Nothing Then OnBox(Box.Text)
+                      Press(Box, "Yes", "OK")
+                  End If
+                  Return False
+              End Function)
+        Every(Function()
+                  If Forms.MeldDeclarations.Visible Then Forms.MeldDeclarations.Button1.PerformClick()
+                  If Not PlayersTurn OrElse OpenBox() IsNot Nothing Then Return False
+                  If Clicks.Count > 0 Then
+                      ClickOn(TheCards(Clicks.Dequeue()))
+                      Return False
+                  End If
+                  GameStarted = False
+                  PlayersTurn = False
+                  Return True
+              End Function)
+    End Sub
+
+    ''' <summary>
+    ''' A new start screen, as the program starts with.
+    ''' </summary>
+    Friend Function StartScreen() As PinochleStartForm
+        Forms.PinochleStartForm = Nothing
+        Return Forms.PinochleStartForm
+    End Function
+
+    ''' <summary>
+    ''' The table as New Game opens it, with sound, animation and waits off.
+    ''' </summary>
+    Friend Function ReadyTable() As Table
+        Pinochle.My.Settings.Sound = False
+        Pinochle.My.Settings.Animation = False
+        Pinochle.My.Settings.Speed = 0
+        Dim T As Table = Forms.Table
+        If Not T.Visible Then T.Show()
+        DelayMS = 0
+        Return T
+    End Function
+
+    ''' <summary>
+    ''' The number of the card of that rank and suit (Copy 1 for the second of the pair).
+    ''' </summary>
+    Friend Function Pick(ByVal Rank As Ranks, ByVal Suit As Suits, Optional ByVal Copy As Integer = 0) As Integer
+        If Cards(1).DisplayName Is Nothing Then ReadyTable()
+        For N As Integer = 1 To 48
+            If Cards(N).Rank = Rank AndAlso Cards(N).TheSuit = Suit Then
+                If Copy = 0 Then Return N
+                Copy -= 1
+            End If
+        Next
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' A new game's hand on the table: trumps, the player's and the computer's cards and the up card,
+    ''' the rest in the stock, an empty log; returns the table.
+    ''' </summary>
+    Friend Function Hand(ByVal Trump As Suits, ByVal Player() As Integer, ByVal Computer() As Integer, ByVal Up As Integer) As Table
+        Dim T As Table = ReadyTable()
+        GameStarted = False
+        ClearIt()
+        Trumps = Trump
+        For Each N As Integer In Player
+            Cards(N).Where = WH.HandP
+        Next
+        For Each N As Integer In Computer
+            Cards(N).Where = WH.HandR
+        Next
+        UpCard = Up
+        Cards(Up).Where = WH.TheTrump
+        Forms.EventsList.RTBEvents.Clear()
+        Return T
+    End Function
+
+    Friend Function Held(ByVal Who As WH) As Integer
+        Return Cards.Count(Function(C) C.Where = Who)
+    End Function
+
+    Friend Function FaceUp(ByVal N As Integer) As Boolean
+        Return TheCards(N).Image Is Cards(N).CardImage
+    End Function
+
+    Friend Function Log() As String
+        Return Forms.EventsList.RTBEvents.Text
     End Function
 End Module
