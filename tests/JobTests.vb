@@ -126,7 +126,7 @@ Public Class JobTests
                  Dealer = WH.HandP
                  Dim Dealt As Boolean = False
                  Every(Function()
-                           If Not PlayersTurn Then Return False
+                           If Not WaitingForACard() Then Return False
                            Assert.Equal(WH.HandR, Dealer)
                            Assert.Equal(WH.HandP, PlayingFirst)
                            Assert.Equal(12, Held(WH.HandP))

@@ -38,6 +38,15 @@ Friend Module TestSupport
     ''' Runs Body on the test thread and shows its failure, or the first failure of a timer's step.
     ''' A body left waiting after a failure keeps the thread, so later tests fail at once.
     ''' </summary>
+    ' What the program waits in, for a test that did not come back.
+    Private Function Waiting() As String
+        Dim Shown As String = ""
+        For Each F As Form In Application.OpenForms
+            If F.Visible Then Shown &= F.Name & " [" & F.Text & "] "
+        Next
+        Return Shown & String.Format("PlayersTurn={0} GameStarted={1} RoundOne={2} RoundTwo={3} NumTricks={4} PlayerMelding={5}", PlayersTurn, GameStarted, RoundOne, RoundTwo, NumTricks, PlayerMelding)
+    End Function
+
     Friend Sub OnUi(ByVal Body As Action)
         If Stuck Then Throw New InvalidOperationException("an earlier test left the program waiting")
         Failure = Nothing
@@ -58,7 +67,7 @@ Friend Module TestSupport
         Dim Waited As Integer = 0
         Do Until Done.Wait(100) OrElse Failure IsNot Nothing
             Waited += 100
-            If Waited > 180000 Then Failure = ExceptionDispatchInfo.Capture(New TimeoutException("the program did not come back"))
+            If Waited > 180000 Then Failure = ExceptionDispatchInfo.Capture(New TimeoutException("the program did not come back: " & Waiting()))
         Loop
         Stuck = Not Done.IsSet
         If Failure IsNot Nothing Then Failure.Throw()
@@ -158,11 +167,23 @@ Friend Module TestSupport
     End Sub
 
     ''' <summary>
+    ''' Whether the program waits for the player's card: the innermost of its routines on the stack is
+    ''' Round1's or Round2's loop round Application.DoEvents, with no box or dialog opened above it.
+    ''' </summary>
+    Friend Function WaitingForACard() As Boolean
+        For Each Frame As StackFrame In New StackTrace().GetFrames()
+            Dim Method As MethodBase = Frame.GetMethod()
+            If Method.Name = "ShowDialog" OrElse Method.DeclaringType Is GetType(MessageBox) Then Return False
+            If Method.DeclaringType.Assembly Is GetType(Table).Assembly Then Return PlayersTurn AndAlso (Method.Name = "Round1" OrElse Method.Name = "Round2")
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
     ''' Plays as the player while the program waits: every box is kept in Seen, handed to OnBox and
-    ''' answered Yes or OK, the meld dialog is cancelled, and at the player's turn, with no box open (a
-    ''' modal box keeps the table from clicks), the next card of
-    ''' Clicks is clicked. With no clicks left the game is stopped at that turn, where the program
-    ''' looks whether the game has stopped.
+    ''' answered Yes or OK, the meld dialog is cancelled, and when the program waits for the player's
+    ''' card the next card of Clicks is clicked. With no clicks left the game is stopped at that wait,
+    ''' after which the program looks whether the game has stopped.
     ''' </summary>
     Friend Sub Play(ByVal Seen As List(Of String), ByVal Clicks As Queue(Of Integer), Optional ByVal OnBox As Action(Of String) = Nothing)
         Dim Last As Form = Nothing
@@ -178,7 +199,7 @@ Friend Module TestSupport
               End Function)
         Every(Function()
                   If Forms.MeldDeclarations.Visible Then Forms.MeldDeclarations.Button1.PerformClick()
-                  If Not PlayersTurn OrElse OpenBox() IsNot Nothing Then Return False
+                  If Not WaitingForACard() Then Return False
                   If Clicks.Count > 0 Then
                       ClickOn(TheCards(Clicks.Dequeue()))
                       Return False
