@@ -235,11 +235,12 @@ Public Class MeldDeclarations
 
    
     ''' <summary>
-    ''' Cancel scores nothing. It hides the suit panel and clears PlayerMelding so play continues
-    ''' with taking a card.
+    ''' Cancel scores nothing. It hides the suit panel, shows the meld list again for the next
+    ''' showing, and clears PlayerMelding so play continues with taking a card.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.FramMarriage.Visible = False
+        Me.FramDeclare.Visible = True
         PlayerMelding = False
         Me.Close()
 

@@ -212,6 +212,40 @@ Public Class RuleTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub CancelFromTheMarriagePanelShowsTheMeldListAtTheNextWonTrick()
+        OnUi(Sub()
+                 Dim King As Integer = Pick(Ranks.King, Suits.Diamonds)
+                 Dim T As Table = Hand(Suits.Clubs, {King, Pick(Ranks.Queen, Suits.Diamonds)}, {}, Pick(Ranks.Ten, Suits.Clubs))
+                 GameStarted = True
+                 NumTricks = 1
+                 Dim Dialog As MeldDeclarations = Forms.MeldDeclarations
+                 Dim Shown As New List(Of Boolean)
+                 Every(Function()
+                           If Not Dialog.Visible Then Return False
+                           Shown.Add(Dialog.CmdMakeMarriage.Visible)
+                           ClickOn(Dialog.CmdMakeMarriage)
+                           If Shown.Count = 1 Then
+                               Dialog.Button1.PerformClick()
+                               Return False
+                           End If
+                           ClickOn(Dialog.CmdDiamonds)
+                           Return True
+                       End Function)
+                 For Each Copy As Integer In {0, 1}
+                     PlayingFirst = WH.HandP
+                     StartCard = Pick(Ranks.Ace, Suits.Hearts, Copy)
+                     SecondCard = Pick(Ranks.Nine, Suits.Hearts, Copy)
+                     Cards(StartCard).Where = WH.Played
+                     Cards(SecondCard).Where = WH.Played
+                     CallPrivate(T, "WhoWonTrick")
+                 Next
+                 Assert.Equal({True, True}, Shown)
+                 Assert.Equal("20", T.LblTotalMeldsP.Text)
+                 Assert.True(FaceUp(King))
+             End Sub)
+    End Sub
+
     ' Clicks Card in round two, following Lead, and gives whether it was played.
     Private Function Follow(ByVal Lead As Integer, ByVal Player() As Integer, ByVal Card As Integer) As Boolean
         Hand(Suits.Spades, Player, {}, Pick(Ranks.Ten, Suits.Spades, 1))
