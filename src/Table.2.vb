@@ -136,9 +136,9 @@ Partial Public Class Table
 
         If Not PlayersTurn Then Exit Sub            'At this point is the player making a selection?
 
-        ' In round two the leader may play any card. The follower must follow suit, or else trump
-        ' if able.
-        If RoundTwo Then                            'What round is it
+        ' In round two, as in round one, only a card in the player's hand is played. The leader may
+        ' play any of them. The follower must follow suit, or else trump if able.
+        If RoundTwo And Cards(tagid).Where = WH.HandP Then 'What round is it
             If PlayingFirst = WH.HandP And Cards(tagid).Where = WH.HandP Then   'Has player already won the toss,if so
                 ' playing first, play any card
                 StartCard = tagid

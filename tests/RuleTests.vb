@@ -246,16 +246,18 @@ Public Class RuleTests
              End Sub)
     End Sub
 
-    ' Clicks Card in round two, following Lead, and gives whether it was played.
-    Private Function Follow(ByVal Lead As Integer, ByVal Player() As Integer, ByVal Card As Integer) As Boolean
+    ' Clicks Card in round two after Lead, the computer's lead or, with Leader WH.HandP, the last
+    ' trick's, and gives whether it was played. A Card not in Player lies in the won-trick pile.
+    Private Function Follow(ByVal Lead As Integer, ByVal Player() As Integer, ByVal Card As Integer, Optional ByVal Leader As WH = WH.HandR) As Boolean
         Hand(Suits.Spades, Player, {}, Pick(Ranks.Ten, Suits.Spades, 1))
         GameStarted = True
         RoundTwo = True
-        PlayingFirst = WH.HandR
+        PlayingFirst = Leader
         PlayersTurn = True
         StartCard = Lead
         StartSuit = Cards(Lead).TheSuit
         Cards(Lead).Where = WH.Played
+        If Cards(Card).Where = WH.Deck Then Cards(Card).Where = WH.Played
         ClickOn(TheCards(Card))
         Return Cards(Card).Where = WH.Played And Not PlayersTurn
     End Function
@@ -274,6 +276,9 @@ Public Class RuleTests
                  Assert.False(Follow(Lead, {Club, Trump}, Club))
                  Assert.True(Follow(Lead, {Club, Trump}, Trump))
                  Assert.True(Follow(Lead, {Club, Pick(Ranks.Nine, Suits.Diamonds)}, Club))
+                 Dim PileHeart As Integer = Pick(Ranks.Ace, Suits.Hearts)
+                 Assert.False(Follow(Lead, {Heart, Trump}, PileHeart))
+                 Assert.False(Follow(Lead, {Heart, Trump}, PileHeart, WH.HandP))
                  Assert.StartsWith("Must play suit led.: ", Seen(0))
                  Assert.StartsWith("Must play Trump.: ", Seen(1))
              End Sub)
