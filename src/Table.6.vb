@@ -222,9 +222,9 @@ find2C: Return Temp
                 GameStarted = False
                 DealCards()
             Case DialogResult.No
-                ' Application.Exit only asks the forms to close and then returns. The End
+                ' Close raises FormClosing, so the leave question comes first. The End
                 ' statement after it stops the program at once, so the caller does not carry on.
-                Application.Exit()
+                Close()
                 End
         End Select
     End Sub
@@ -247,7 +247,7 @@ find2C: Return Temp
                 DealCards()
 
             Case DialogResult.No
-                Application.Exit()
+                Close()
                 End
         End Select
     End Sub

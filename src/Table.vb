@@ -137,7 +137,6 @@ StartAgain:
             Select Case MessageBox.Show(My.Settings.Pname & " are you quite sure you want to leave the game?", "Pinochle", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 Case Windows.Forms.DialogResult.Yes
                     ' End stops the process at once, so no later closing code runs.
-                    Application.Exit()
                     End
                 Case Windows.Forms.DialogResult.No
                     ' Cancelling keeps the form and the game open.
@@ -149,9 +148,8 @@ StartAgain:
         End Try
     End Sub
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
-        ' Application.Exit raises FormClosing, so the leave prompt still appears and answering No
-        ' keeps the game running.
-        Application.Exit()
+        ' Close raises FormClosing, so the leave prompt appears once and answering No keeps the
+        ' game running.
         Close()
     End Sub
 #End Region

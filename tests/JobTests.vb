@@ -385,9 +385,10 @@ Public Class JobTests
                  Dim T As Table = ReadyTable()
                  Answer(Seen, "No", "No", "No")
                  T.ExitToolStripMenuItem.PerformClick()
+                 Assert.Equal(1, Seen.Count)
                  T.Close()
                  Assert.True(T.Visible)
-                 Assert.Equal(3, Seen.Count)
+                 Assert.Equal(2, Seen.Count)
                  Assert.All(Seen, Sub(S) Assert.Equal("Pinochle: " & Pinochle.My.Settings.Pname & " are you quite sure you want to leave the game?", S))
              End Sub)
     End Sub
