@@ -183,7 +183,7 @@ Public Module MoVarsAndStartup
         For I = 1 To 48
             If Cards(I).Where = WH.Deck Then
                 TheCards(I).Image = My.Resources.Back3
-                TheCards(I).Location = New Point(0, 286)
+                TheCards(I).Location = New Point(0, 236)
                 TheCards(I).Visible = True
             End If
         Next

@@ -134,6 +134,7 @@ Public Class JobTests
                            For N As Integer = 1 To 48
                                If Cards(N).Where = WH.HandP Then Assert.True(FaceUp(N))
                                If Cards(N).Where = WH.HandR Then Assert.False(FaceUp(N))
+                               If Cards(N).Where = WH.Deck Then Assert.False(TheCards(N).Bounds.IntersectsWith(T.LblStock.Bounds))
                            Next
                            Assert.Equal(WH.TheTrump, Cards(UpCard).Where)
                            Assert.True(FaceUp(UpCard))

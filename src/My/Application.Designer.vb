@@ -11,6 +11,14 @@ Namespace My
             Me.SaveMySettingsOnExit = True
         End Sub
 
+        ' The generated Main sets the text rendering default from this. Under Mono the table's
+        ' bordered AutoSize labels draw their text only with compatible text rendering.
+        Protected Shared Shadows ReadOnly Property UseCompatibleTextRendering() As Boolean
+            Get
+                Return True
+            End Get
+        End Property
+
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.Pinochle.PinochleStartForm
