@@ -194,8 +194,7 @@ Partial Public Class Table
                         WhichSortP()                                        ' the computer is forced to play a trump
 
 
-                    End If
-                    If Not HasTrumps(WH.HandP) Then                                 ' The player doesn't  have a trump
+                    ElseIf Not HasTrumps(WH.HandP) Then                             ' The player doesn't  have a trump
                         SecondCard = tagid                                          ' so play it, because he doesn't have the 
                         SecondSuit = Cards(SecondCard).TheSuit                     ' suit as in the null return above in 1st test   
                         Cards(SecondCard).Where = WH.Played

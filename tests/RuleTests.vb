@@ -275,6 +275,7 @@ Public Class RuleTests
                  Assert.True(Follow(Lead, {Heart, Trump}, Heart))
                  Assert.False(Follow(Lead, {Club, Trump}, Club))
                  Assert.True(Follow(Lead, {Club, Trump}, Trump))
+                 Assert.Equal(Pinochle.My.Settings.Pname & " played Nine of Spades", Log().Trim())
                  Assert.True(Follow(Lead, {Club, Pick(Ranks.Nine, Suits.Diamonds)}, Club))
                  Dim PileHeart As Integer = Pick(Ranks.Ace, Suits.Hearts)
                  Assert.False(Follow(Lead, {Heart, Trump}, PileHeart))
