@@ -110,8 +110,8 @@ Partial Public Class Table
                 MoVarsAndStartup.PauseIt()
                 TakeCard(MoVarsAndStartup.WH.HandP)
             End If
-            ' Ends the loop if the game stopped while cards were being drawn.
-            If MoVarsAndStartup.GameStarted = False Then MoVarsAndStartup.NumTricks = 12
+            ' Returns if the game stopped while cards were being drawn.
+            If MoVarsAndStartup.GameStarted = False Then Exit Sub
         Loop While MoVarsAndStartup.NumTricks <> 12
 
         '12 tricks taken, round ends, starting Round 2

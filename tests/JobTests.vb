@@ -168,7 +168,13 @@ Public Class JobTests
                  PlayingFirst = WH.HandP
                  NumStock = 24
                  Play(Seen, New Queue(Of Integer)({Ace}))
+                 Every(Function()
+                           If Not New StackTrace().GetFrames().Any(Function(F) F.GetMethod().Name = "TakeCard") Then Return False
+                           GameStarted = False
+                           Return True
+                       End Function)
                  CallPrivate(T, "Round1")
+                 Assert.Empty(Seen)
                  Assert.Contains(Pinochle.My.Settings.Pname & " played Ace of Hearts", Log())
                  Assert.Contains(Pinochle.My.Settings.Rname & " played card Nine of Clubs", Log())
                  Assert.Equal("11", T.LblLastTrickP.Text)
