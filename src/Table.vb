@@ -113,12 +113,13 @@ StartAgain:
     Private Sub NewGameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewGameToolStripMenuItem.Click
         ' Don't allow starting new game until current game finished
         If GameStarted Then
-            ' Only a game in progress asks first. No returns without dealing.
+            ' Only a game in progress asks first. Yes deals here and returns; No returns without dealing.
             Dim response As DialogResult = MessageBox.Show("You are in the middle of a game. Really start a new one?", "Really start New Game?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If response = Windows.Forms.DialogResult.Yes Then
                 GameStarted = False
                 ToolStripTarget.Text = "Target Score:- " & My.Settings.TargetScore
                 DealCards()
+                Exit Sub
             Else
                 Exit Sub
             End If

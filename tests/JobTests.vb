@@ -147,14 +147,24 @@ Public Class JobTests
                            T.NewGameToolStripMenuItem.PerformClick()
                            Assert.Equal(Up, UpCard)
                            Assert.True(GameStarted)
+                           Dim Deals As Integer = 0
+                           Every(Function()
+                                     If Not WaitingForACard() Then Return False
+                                     Deals += 1
+                                     GameStarted = False
+                                     PlayersTurn = False
+                                     Return False
+                                 End Function)
+                           Answer(Seen, "Yes")
+                           T.NewGameToolStripMenuItem.PerformClick()
+                           Assert.Equal(1, Deals)
                            Dealt = True
-                           GameStarted = False
-                           PlayersTurn = False
                            Return True
                        End Function)
                  T.NewGameToolStripMenuItem.PerformClick()
                  Assert.True(Dealt)
-                 Assert.StartsWith("Really start New Game?: ", Assert.Single(Seen))
+                 Assert.Equal(2, Seen.Count)
+                 Assert.All(Seen, Sub(S) Assert.StartsWith("Really start New Game?: ", S))
              End Sub)
     End Sub
 
