@@ -12,6 +12,7 @@ Partial Public Class Table
         Dim lgb As New LinearGradientBrush(New Point(0, 0), New Point(Width, 23), Color.Bisque, Color.BurlyWood)
 
         g.FillRectangle(lgb, ClientRectangle)
+        lgb.Dispose()
         ' This green area, 250 to 450 across and 230 to 330 down, holds the stacked pack placed by
         ' SortPlacePack, which runs from (365, 290) to (318, 243).
         e.Graphics.FillRectangle(Brushes.DarkSeaGreen, 250, 230, 200, 100)
@@ -235,9 +236,10 @@ Partial Public Class Table
 
     ''' <summary>
     ''' Deals one card to the computer. DelayMS drops to 25 for the animation steps and is put back
-    ''' to the speed setting afterwards.
+    ''' to the caller's delay afterwards.
     ''' </summary>
     Private Sub DealC()
+        Dim Delay As Integer = DelayMS
         DelayMS = 25
         Dim cardNo As Integer = GetSingleCard()     'Function returns random card
         Cards(cardNo).Where = WH.HandR
@@ -254,7 +256,7 @@ Partial Public Class Table
             PlayCarddealSnd()
         End If
         SortR()
-        DelayMS = My.Settings.Speed
+        DelayMS = Delay
 
     End Sub
 
@@ -262,6 +264,7 @@ Partial Public Class Table
     ''' Deals one card to the player with the same short delay, restored at the end.
     ''' </summary>
     Private Sub DealP()
+        Dim Delay As Integer = DelayMS
         DelayMS = 25
         Dim cardNo As Integer = GetSingleCard()
         Cards(cardNo).Where = WH.HandP          ' change location from deck to player's hand
@@ -280,7 +283,7 @@ Partial Public Class Table
         End If
         WhichSortP()
         PauseIt()
-        DelayMS = My.Settings.Speed
+        DelayMS = Delay
     End Sub
 
     Private Sub ChangeCursorHand()      ' change the cursor to the Hand
