@@ -11,65 +11,65 @@ Partial Class Table
 
         JC = 27
         QH = 470
-        MoVarsAndStartup.DelayMS = My.Settings.Speed
+        DelayMS = My.Settings.Speed
 
         For S = 1 To 48
-            If MoVarsAndStartup.Cards(S).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(S).JacksW = True Then
-                    MoVarsAndStartup.TheCards(S).Location = New Point(QH, JC)
-                    MoVarsAndStartup.TheCards(S).Image = MoVarsAndStartup.Cards(S).CardImage
-                    MoVarsAndStartup.TheCards(S).Visible = True
-                    MoVarsAndStartup.TheCards(S).BringToFront()
+            If Cards(S).Where = WH.HandR Then
+                If Cards(S).JacksW = True Then
+                    TheCards(S).Location = New Point(QH, JC)
+                    TheCards(S).Image = Cards(S).CardImage
+                    TheCards(S).Visible = True
+                    TheCards(S).BringToFront()
                     QH = CShort(QH + 5)
                 End If
             End If
         Next S
 
         For I = 1 To 48
-            If MoVarsAndStartup.Cards(I).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(I).QueensW = True Then
-                    MoVarsAndStartup.TheCards(I).Location = New Point(QH, JC)
-                    MoVarsAndStartup.TheCards(I).Image = MoVarsAndStartup.Cards(I).CardImage
-                    MoVarsAndStartup.TheCards(I).Visible = True
-                    MoVarsAndStartup.TheCards(I).BringToFront()
+            If Cards(I).Where = WH.HandR Then
+                If Cards(I).QueensW = True Then
+                    TheCards(I).Location = New Point(QH, JC)
+                    TheCards(I).Image = Cards(I).CardImage
+                    TheCards(I).Visible = True
+                    TheCards(I).BringToFront()
                     QH = CShort(QH + 5)
                 End If
             End If
         Next I
 
         For J = 1 To 48
-            If MoVarsAndStartup.Cards(J).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(J).KingsW = True Then
-                    MoVarsAndStartup.TheCards(J).Location = New Point(QH, JC)
-                    MoVarsAndStartup.TheCards(J).Image = MoVarsAndStartup.Cards(J).CardImage
-                    MoVarsAndStartup.TheCards(J).Visible = True
-                    MoVarsAndStartup.TheCards(J).BringToFront()
+            If Cards(J).Where = WH.HandR Then
+                If Cards(J).KingsW = True Then
+                    TheCards(J).Location = New Point(QH, JC)
+                    TheCards(J).Image = Cards(J).CardImage
+                    TheCards(J).Visible = True
+                    TheCards(J).BringToFront()
                     QH = CShort(QH + 5)
                 End If
             End If
         Next J
 
         For D = 0 To 48
-            If MoVarsAndStartup.Cards(D).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(D).AcesW = True Then
-                    MoVarsAndStartup.TheCards(D).Location = New Point(QH, JC)
-                    MoVarsAndStartup.TheCards(D).Image = MoVarsAndStartup.Cards(D).CardImage
-                    MoVarsAndStartup.TheCards(D).Visible = True
-                    MoVarsAndStartup.TheCards(D).BringToFront()
+            If Cards(D).Where = WH.HandR Then
+                If Cards(D).AcesW = True Then
+                    TheCards(D).Location = New Point(QH, JC)
+                    TheCards(D).Image = Cards(D).CardImage
+                    TheCards(D).Visible = True
+                    TheCards(D).BringToFront()
                     QH = CShort(QH + 5)
                 End If
             End If
         Next D
 
-        MoVarsAndStartup.PlayCardSound()
-        MoVarsAndStartup.DelayMS = My.Settings.Speed
+        PlayCardSound()
+        DelayMS = My.Settings.Speed
     End Sub
 
     ''' <summary>
     ''' Melds four cards of the given rank, one of each suit, from the computer's hand. Scores 100
     ''' for Aces, 80 for Kings, 60 for Queens and 40 for Jacks.
     ''' </summary>
-    Private Function HasFourW(ByVal TheValue As MoVarsAndStartup.Ranks) As Boolean
+    Private Function HasFourW(ByVal TheValue As Ranks) As Boolean
         Dim Ans As Boolean = False
         ' Only elements 1 to 4 are used, one per suit in the order Diamonds, Clubs, Hearts,
         ' Spades. A 0 means no card was found, since card indices start at 1.
@@ -77,18 +77,18 @@ Partial Class Table
         Dim N, F, G, H, J, L As Byte
         Dim M, B, K, V As Integer
 
-        MoVarsAndStartup.DelayMS = CInt(My.Settings.Speed + 250)
+        DelayMS = CInt(My.Settings.Speed + 250)
 
         For N = 1 To 4
             TheFours(N) = 0
         Next N
 
         For M = 1 To 48
-            If MoVarsAndStartup.Cards(M).Where = MoVarsAndStartup.WH.HandR Then
+            If Cards(M).Where = WH.HandR Then
                 ' Exit For takes the first matching card of each suit by index, and NoFours must
                 ' still be False. Any other copy of that card stays unflagged.
-                If MoVarsAndStartup.Cards(M).Rank = TheValue And MoVarsAndStartup.Cards(M).NoFours = False And _
-                    MoVarsAndStartup.Cards(M).TheSuit = MoVarsAndStartup.Suits.Diamonds Then
+                If Cards(M).Rank = TheValue And Cards(M).NoFours = False And _
+                    Cards(M).TheSuit = Suits.Diamonds Then
                     TheFours(1) = CShort(M)
                     Exit For
                 End If
@@ -96,9 +96,9 @@ Partial Class Table
         Next M
 
         For B = 1 To 48
-            If MoVarsAndStartup.Cards(B).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(B).Rank = TheValue And MoVarsAndStartup.Cards(B).NoFours = False And _
-                    MoVarsAndStartup.Cards(B).TheSuit = MoVarsAndStartup.Suits.Clubs Then
+            If Cards(B).Where = WH.HandR Then
+                If Cards(B).Rank = TheValue And Cards(B).NoFours = False And _
+                    Cards(B).TheSuit = Suits.Clubs Then
                     TheFours(2) = CShort(B)
                     Exit For
                 End If
@@ -106,9 +106,9 @@ Partial Class Table
         Next B
 
         For K = 1 To 48
-            If MoVarsAndStartup.Cards(K).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(K).Rank = TheValue And MoVarsAndStartup.Cards(K).NoFours = False And _
-                    MoVarsAndStartup.Cards(K).TheSuit = MoVarsAndStartup.Suits.Hearts Then
+            If Cards(K).Where = WH.HandR Then
+                If Cards(K).Rank = TheValue And Cards(K).NoFours = False And _
+                    Cards(K).TheSuit = Suits.Hearts Then
                     TheFours(3) = CShort(K)
                     Exit For
                 End If
@@ -116,9 +116,9 @@ Partial Class Table
         Next K
 
         For V = 1 To 48
-            If MoVarsAndStartup.Cards(V).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(V).Rank = TheValue And MoVarsAndStartup.Cards(V).NoFours = False And _
-                    MoVarsAndStartup.Cards(V).TheSuit = MoVarsAndStartup.Suits.Spades Then
+            If Cards(V).Where = WH.HandR Then
+                If Cards(V).Rank = TheValue And Cards(V).NoFours = False And _
+                    Cards(V).TheSuit = Suits.Spades Then
                     TheFours(4) = CShort(V)
                     Exit For
                 End If
@@ -134,76 +134,76 @@ Partial Class Table
             End If
         Next F
 
-        If TheValue = MoVarsAndStartup.Ranks.Jack Then
+        If TheValue = Ranks.Jack Then
             For G = 1 To 4
-                MoVarsAndStartup.Cards(TheFours(G)).Melded = True
+                Cards(TheFours(G)).Melded = True
                 ' NoFours keeps these cards out of a later four of the same rank. The rank flag
                 ' set beside it is what SortFoursW uses to place them.
-                MoVarsAndStartup.Cards(TheFours(G)).NoFours = True
-                MoVarsAndStartup.Cards(TheFours(G)).JacksW = True
+                Cards(TheFours(G)).NoFours = True
+                Cards(TheFours(G)).JacksW = True
             Next G
         End If
 
-        If TheValue = MoVarsAndStartup.Ranks.Queen Then
+        If TheValue = Ranks.Queen Then
             For H = 1 To 4
-                MoVarsAndStartup.Cards(TheFours(H)).Melded = True
-                MoVarsAndStartup.Cards(TheFours(H)).NoFours = True
-                MoVarsAndStartup.Cards(TheFours(H)).QueensW = True
+                Cards(TheFours(H)).Melded = True
+                Cards(TheFours(H)).NoFours = True
+                Cards(TheFours(H)).QueensW = True
             Next H
         End If
 
-        If TheValue = MoVarsAndStartup.Ranks.King Then
+        If TheValue = Ranks.King Then
             For J = 1 To 4
-                MoVarsAndStartup.Cards(TheFours(J)).Melded = True
-                MoVarsAndStartup.Cards(TheFours(J)).NoFours = True
-                MoVarsAndStartup.Cards(TheFours(J)).KingsW = True
+                Cards(TheFours(J)).Melded = True
+                Cards(TheFours(J)).NoFours = True
+                Cards(TheFours(J)).KingsW = True
             Next J
         End If
 
-        If TheValue = MoVarsAndStartup.Ranks.Ace Then
+        If TheValue = Ranks.Ace Then
             For L = 1 To 4
-                MoVarsAndStartup.Cards(TheFours(L)).Melded = True
-                MoVarsAndStartup.Cards(TheFours(L)).NoFours = True
-                MoVarsAndStartup.Cards(TheFours(L)).AcesW = True
+                Cards(TheFours(L)).Melded = True
+                Cards(TheFours(L)).NoFours = True
+                Cards(TheFours(L)).AcesW = True
             Next L
         End If
 
         SortFoursW()
         Select Case TheValue
-            Case MoVarsAndStartup.Ranks.Ace
-                MoVarsAndStartup.ScoreLastMeld(1) = 100
-                MoVarsAndStartup.ShowScoresMelds(MoVarsAndStartup.WH.HandR)
-                MoVarsAndStartup.UpdateStatus(My.Settings.Rname & " receives 100 for 4 Aces.", 1)
-                MoVarsAndStartup.UpdateStatus("========", 1)
-                MoVarsAndStartup.SortR()
+            Case Ranks.Ace
+                ScoreLastMeld(1) = 100
+                ShowScoresMelds(WH.HandR)
+                UpdateStatus(My.Settings.Rname & " receives 100 for 4 Aces.", 1)
+                UpdateStatus("========", 1)
+                SortR()
                 Ans = True
 
-            Case MoVarsAndStartup.Ranks.King
-                MoVarsAndStartup.ScoreLastMeld(1) = 80
-                MoVarsAndStartup.ShowScoresMelds(MoVarsAndStartup.WH.HandR)
-                MoVarsAndStartup.UpdateStatus(My.Settings.Rname & " receives 80 for 4 Kings.", 1)
-                MoVarsAndStartup.UpdateStatus("========", 1)
-                MoVarsAndStartup.SortR()
+            Case Ranks.King
+                ScoreLastMeld(1) = 80
+                ShowScoresMelds(WH.HandR)
+                UpdateStatus(My.Settings.Rname & " receives 80 for 4 Kings.", 1)
+                UpdateStatus("========", 1)
+                SortR()
                 Ans = True
 
-            Case MoVarsAndStartup.Ranks.Queen
-                MoVarsAndStartup.ScoreLastMeld(1) = 60
-                MoVarsAndStartup.ShowScoresMelds(MoVarsAndStartup.WH.HandR)
-                MoVarsAndStartup.UpdateStatus(My.Settings.Rname & " receives 60 for 4 Queens.", 1)
-                MoVarsAndStartup.UpdateStatus("========", 1)
-                MoVarsAndStartup.SortR()
+            Case Ranks.Queen
+                ScoreLastMeld(1) = 60
+                ShowScoresMelds(WH.HandR)
+                UpdateStatus(My.Settings.Rname & " receives 60 for 4 Queens.", 1)
+                UpdateStatus("========", 1)
+                SortR()
                 Ans = True
 
-            Case MoVarsAndStartup.Ranks.Jack
-                MoVarsAndStartup.ScoreLastMeld(1) = 40
-                MoVarsAndStartup.ShowScoresMelds(MoVarsAndStartup.WH.HandR)
-                MoVarsAndStartup.UpdateStatus(My.Settings.Rname & " receives 40 for 4 Jacks.", 1)
-                MoVarsAndStartup.UpdateStatus("========", 1)
-                MoVarsAndStartup.SortR()
+            Case Ranks.Jack
+                ScoreLastMeld(1) = 40
+                ShowScoresMelds(WH.HandR)
+                UpdateStatus(My.Settings.Rname & " receives 40 for 4 Jacks.", 1)
+                UpdateStatus("========", 1)
+                SortR()
                 Ans = True
 
             Case Else
-                MoVarsAndStartup.DelayMS = My.Settings.Speed
+                DelayMS = My.Settings.Speed
         End Select
 
         Return Ans

@@ -12,21 +12,21 @@ Partial Public Class Table
         Xd = 60
 
         For J = 1 To 48
-            If MoVarsAndStartup.Cards(J).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(J).MarriageW = True Then
-                    MoVarsAndStartup.TheCards(J).Image = MoVarsAndStartup.Cards(J).CardImage
-                    MoVarsAndStartup.TheCards(J).Left = Xd
-                    MoVarsAndStartup.TheCards(J).Top = Y
-                    MoVarsAndStartup.TheCards(J).BringToFront()
+            If Cards(J).Where = WH.HandR Then
+                If Cards(J).MarriageW = True Then
+                    TheCards(J).Image = Cards(J).CardImage
+                    TheCards(J).Left = Xd
+                    TheCards(J).Top = Y
+                    TheCards(J).BringToFront()
                     Xd = CShort(Xd + 10)
                 End If
             End If
         Next J
 
-        MoVarsAndStartup.PlayCardSound()
-        MoVarsAndStartup.DelayMS = CInt(My.Settings.Speed + 200)
-        MoVarsAndStartup.PauseIt()
-        MoVarsAndStartup.DelayMS = My.Settings.Speed
+        PlayCardSound()
+        DelayMS = CInt(My.Settings.Speed + 200)
+        PauseIt()
+        DelayMS = My.Settings.Speed
     End Sub
 
     ''' <summary>
@@ -34,7 +34,7 @@ Partial Public Class Table
     ''' eligible only if MarriageW, NoMarriage and DoubleBZW are all False. Returns False, with no
     ''' flags changed, if either card is missing.
     ''' </summary>
-    Private Function MakeMarriageW(ByVal TheSuit As MoVarsAndStartup.Suits) As Boolean
+    Private Function MakeMarriageW(ByVal TheSuit As Suits) As Boolean
         Dim I, F, G As Integer
         Dim K, L As Integer
         Dim Ans As Boolean
@@ -42,9 +42,9 @@ Partial Public Class Table
         Ans = False
 
         For I = 1 To 48
-            If MoVarsAndStartup.Cards(I).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(I).Rank = MoVarsAndStartup.Ranks.King And MoVarsAndStartup.Cards(I).TheSuit = TheSuit And _
-                    MoVarsAndStartup.Cards(I).MarriageW = False And MoVarsAndStartup.Cards(I).NoMarriage = False And MoVarsAndStartup.Cards(I).DoubleBZW = False Then
+            If Cards(I).Where = WH.HandR Then
+                If Cards(I).Rank = Ranks.King And Cards(I).TheSuit = TheSuit And _
+                    Cards(I).MarriageW = False And Cards(I).NoMarriage = False And Cards(I).DoubleBZW = False Then
                     K = I
                     Exit For
                 End If
@@ -56,9 +56,9 @@ Partial Public Class Table
             Ans = False
         Else
             For F = 1 To 48
-                If MoVarsAndStartup.Cards(F).Where = MoVarsAndStartup.WH.HandR Then
-                    If MoVarsAndStartup.Cards(F).Rank = MoVarsAndStartup.Ranks.Queen And MoVarsAndStartup.Cards(F).TheSuit = TheSuit And _
-                        MoVarsAndStartup.Cards(F).MarriageW = False And MoVarsAndStartup.Cards(F).NoMarriage = False And MoVarsAndStartup.Cards(F).DoubleBZW = False Then
+                If Cards(F).Where = WH.HandR Then
+                    If Cards(F).Rank = Ranks.Queen And Cards(F).TheSuit = TheSuit And _
+                        Cards(F).MarriageW = False And Cards(F).NoMarriage = False And Cards(F).DoubleBZW = False Then
                         L = F
                         Exit For
                     End If
@@ -70,30 +70,30 @@ Partial Public Class Table
             Else
                 If K > 0 And L > 0 Then
                     ' Both cards get NoMarriage, so a later call cannot pair them again.
-                    MoVarsAndStartup.Cards(L).Melded = True
-                    MoVarsAndStartup.Cards(L).MarriageW = True
-                    MoVarsAndStartup.Cards(L).NoMarriage = True
-                    MoVarsAndStartup.Cards(K).Melded = True
-                    MoVarsAndStartup.Cards(K).MarriageW = True
-                    MoVarsAndStartup.Cards(K).NoMarriage = True
+                    Cards(L).Melded = True
+                    Cards(L).MarriageW = True
+                    Cards(L).NoMarriage = True
+                    Cards(K).Melded = True
+                    Cards(K).MarriageW = True
+                    Cards(K).NoMarriage = True
                     SortMarriageW()
                     ' A trump marriage scores 40 and any other scores 20. ScoreLastMeld(1) holds
                     ' the computer's meld points only until ShowScoresMelds has shown them.
-                    If TheSuit = MoVarsAndStartup.Trumps Then
-                        MoVarsAndStartup.ScoreLastMeld(1) += 40
-                        MoVarsAndStartup.ShowScoresMelds(MoVarsAndStartup.WH.HandR)
-                        MoVarsAndStartup.UpdateStatus(My.Settings.Rname & " melded Marriage for 40 points.", 1)
-                        MoVarsAndStartup.UpdateStatus("========", 1)
-                        MoVarsAndStartup.ScoreLastMeld(1) = 0
-                        MoVarsAndStartup.SortR()
+                    If TheSuit = Trumps Then
+                        ScoreLastMeld(1) += 40
+                        ShowScoresMelds(WH.HandR)
+                        UpdateStatus(My.Settings.Rname & " melded Marriage for 40 points.", 1)
+                        UpdateStatus("========", 1)
+                        ScoreLastMeld(1) = 0
+                        SortR()
                         Ans = True
                     Else
-                        MoVarsAndStartup.ScoreLastMeld(1) += 20
-                        MoVarsAndStartup.ShowScoresMelds(MoVarsAndStartup.WH.HandR)
-                        MoVarsAndStartup.UpdateStatus(My.Settings.Rname & " melded Marriage for 20 points.", 1)
-                        MoVarsAndStartup.UpdateStatus("========", 1)
-                        MoVarsAndStartup.ScoreLastMeld(1) = 0
-                        MoVarsAndStartup.SortR()
+                        ScoreLastMeld(1) += 20
+                        ShowScoresMelds(WH.HandR)
+                        UpdateStatus(My.Settings.Rname & " melded Marriage for 20 points.", 1)
+                        UpdateStatus("========", 1)
+                        ScoreLastMeld(1) = 0
+                        SortR()
                         Ans = True
                     End If
                 Else

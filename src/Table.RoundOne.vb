@@ -3,42 +3,42 @@ Partial Public Class Table
     ''' Deals one stock card to the given hand, shows it briefly at a fixed spot and re-sorts that
     ''' hand. Each call lowers NumStock by one.
     ''' </summary>
-    Private Sub TakeCard(ByVal Who As MoVarsAndStartup.WH)
+    Private Sub TakeCard(ByVal Who As WH)
 
-        MoVarsAndStartup.DelayMS = CInt(My.Settings.Speed + 500)
+        DelayMS = CInt(My.Settings.Speed + 500)
 
         Dim X As Integer
         X = GetSingleCard()
 
-        MoVarsAndStartup.NumStock = MoVarsAndStartup.NumStock - 1
-        LblStock.Text = "Stock: " & CStr(MoVarsAndStartup.NumStock)
+        NumStock = NumStock - 1
+        LblStock.Text = "Stock: " & CStr(NumStock)
 
         Select Case Who
-            Case MoVarsAndStartup.WH.HandR
+            Case WH.HandR
                 ' The computer's card counts as in hand before the pause and is given no face
                 ' image here. The player's card, below, gets its face image and is moved into the
                 ' hand only after the pause.
-                MoVarsAndStartup.Cards(X).Where = MoVarsAndStartup.WH.HandR
-                MoVarsAndStartup.TheCards(X).Location = New Point(200, 120)
-                MoVarsAndStartup.TheCards(X).Visible = True
-                MoVarsAndStartup.TheCards(X).BringToFront()
-                MoVarsAndStartup.PauseIt()
-                MoVarsAndStartup.SortR()
+                Cards(X).Where = WH.HandR
+                TheCards(X).Location = New Point(200, 120)
+                TheCards(X).Visible = True
+                TheCards(X).BringToFront()
+                PauseIt()
+                SortR()
 
-            Case MoVarsAndStartup.WH.HandP
+            Case WH.HandP
                 MeldDeclarations.Hide()
-                MoVarsAndStartup.TheCards(X).Location = New Point(195, 440)
-                MoVarsAndStartup.TheCards(X).Image = MoVarsAndStartup.Cards(X).CardImage
-                MoVarsAndStartup.TheCards(X).Visible = True
-                MoVarsAndStartup.TheCards(X).BringToFront()
-                MoVarsAndStartup.PauseIt()
-                MoVarsAndStartup.Cards(X).Where = MoVarsAndStartup.WH.HandP
-                MoVarsAndStartup.WhichSortP()
+                TheCards(X).Location = New Point(195, 440)
+                TheCards(X).Image = Cards(X).CardImage
+                TheCards(X).Visible = True
+                TheCards(X).BringToFront()
+                PauseIt()
+                Cards(X).Where = WH.HandP
+                WhichSortP()
         End Select
 
-        MoVarsAndStartup.PlayCarddealSnd()
-        MoVarsAndStartup.PlaceStock()
-        MoVarsAndStartup.DelayMS = My.Settings.Speed
+        PlayCarddealSnd()
+        PlaceStock()
+        DelayMS = My.Settings.Speed
     End Sub
 
     ''' <summary>
@@ -52,67 +52,67 @@ Partial Public Class Table
         ' Also either player gets a card in the first round as the Stock has cards
         '
 
-        If MoVarsAndStartup.GameStarted = False Then Exit Sub
-        MoVarsAndStartup.WhichRound = 1
+        If GameStarted = False Then Exit Sub
+        WhichRound = 1
 
         Do
             ' NumTricks is raised before the trick is played, so it already equals 12 during the
             ' twelfth trick. WhoWonTrick tests that value to skip the computer's meld.
-            MoVarsAndStartup.NumTricks += 1
-            ToolStripTricksPlayed.Text = "Tricks " & CStr(MoVarsAndStartup.NumTricks)
-            If MoVarsAndStartup.PlayingFirst = MoVarsAndStartup.WH.HandP Then
+            NumTricks += 1
+            ToolStripTricksPlayed.Text = "Tricks " & CStr(NumTricks)
+            If PlayingFirst = WH.HandP Then
                 ToolStripGenInfo.Text = My.Settings.Pname & " please click card you wish to play."
-                MoVarsAndStartup.PlayersTurn = True 'Player plays first card
+                PlayersTurn = True 'Player plays first card
 
                 ' Waits, keeping the form responsive, until PlayersTurn becomes False after the
                 ' player's card is chosen.
                 Do
                     Application.DoEvents()
-                Loop While MoVarsAndStartup.PlayersTurn = True
+                Loop While PlayersTurn = True
 
-                MoVarsAndStartup.PauseIt()
+                PauseIt()
                 ' When the player leads, the computer's reply is stored as SecondCard. When the
                 ' computer leads, its card is StartCard.
-                MoVarsAndStartup.SecondCard = FindCardPlay()
-                MoVarsAndStartup.SecondSuit = MoVarsAndStartup.Cards(MoVarsAndStartup.SecondCard).TheSuit
-                PlayCardBot(MoVarsAndStartup.SecondCard)
+                SecondCard = FindCardPlay()
+                SecondSuit = Cards(SecondCard).TheSuit
+                PlayCardBot(SecondCard)
             Else
-                MoVarsAndStartup.StartCard = FindCardPlay()
-                MoVarsAndStartup.StartSuit = MoVarsAndStartup.Cards(MoVarsAndStartup.StartCard).TheSuit
-                PlayCardBot(MoVarsAndStartup.StartCard)
+                StartCard = FindCardPlay()
+                StartSuit = Cards(StartCard).TheSuit
+                PlayCardBot(StartCard)
 
-                MoVarsAndStartup.PlayersTurn = True  'Player selects to play a card to follow suit or Trump
+                PlayersTurn = True  'Player selects to play a card to follow suit or Trump
                 ToolStripGenInfo.Text = My.Settings.Pname & " please click the card you wish to play"
-                MoVarsAndStartup.PlayersTurn = True
+                PlayersTurn = True
 
                 Do
                     Application.DoEvents()
-                Loop While MoVarsAndStartup.PlayersTurn = True
+                Loop While PlayersTurn = True
 
             End If
             WhoWonTrick()
-            MoVarsAndStartup.TargetReached()
-            If MoVarsAndStartup.GameStarted = False Then Exit Sub
+            TargetReached()
+            If GameStarted = False Then Exit Sub
 
             ' There is no draw after the twelfth trick. The remaining stock card and the up card
             ' are handed out below instead.
-            If MoVarsAndStartup.NumTricks = 12 Then Exit Do       '12 tricks taken, end of round
+            If NumTricks = 12 Then Exit Do       '12 tricks taken, end of round
 
             'Each player takes a card from the Stock including the upcard until the last Stock turn
-            If MoVarsAndStartup.PlayingFirst = MoVarsAndStartup.WH.HandP Then
-                MoVarsAndStartup.PauseIt()
-                TakeCard(MoVarsAndStartup.WH.HandP)
-                MoVarsAndStartup.PauseIt()
-                TakeCard(MoVarsAndStartup.WH.HandR)
+            If PlayingFirst = WH.HandP Then
+                PauseIt()
+                TakeCard(WH.HandP)
+                PauseIt()
+                TakeCard(WH.HandR)
             Else
-                MoVarsAndStartup.PauseIt()
-                TakeCard(MoVarsAndStartup.WH.HandR)
-                MoVarsAndStartup.PauseIt()
-                TakeCard(MoVarsAndStartup.WH.HandP)
+                PauseIt()
+                TakeCard(WH.HandR)
+                PauseIt()
+                TakeCard(WH.HandP)
             End If
             ' Returns if the game stopped while cards were being drawn.
-            If MoVarsAndStartup.GameStarted = False Then Exit Sub
-        Loop While MoVarsAndStartup.NumTricks <> 12
+            If GameStarted = False Then Exit Sub
+        Loop While NumTricks <> 12
 
         '12 tricks taken, round ends, starting Round 2
         'The other cards remaining not played should be sorted for the other player
@@ -124,58 +124,58 @@ Partial Public Class Table
         ' Turns every card still in the Deck face up. P ends as the highest index among them and
         ' is the card given to the last trick's winner.
         For B = 1 To 48
-            If MoVarsAndStartup.Cards(B).Where = MoVarsAndStartup.WH.Deck Then
-                MoVarsAndStartup.TheCards(B).Image = MoVarsAndStartup.Cards(B).CardImage
+            If Cards(B).Where = WH.Deck Then
+                TheCards(B).Image = Cards(B).CardImage
                 P = B
             End If
         Next B
-        MoVarsAndStartup.NumStock = 0 'reset
+        NumStock = 0 'reset
         LblStock.Text = "Stock 0"
 
         ' The winner of the twelfth trick receives the last stock card and 10 points. The other
         ' side receives the up card.
-        If MoVarsAndStartup.PlayingFirst = MoVarsAndStartup.WH.HandP Then
-            MoVarsAndStartup.ScoreLastTrick(0) = 10    'satisfy 'You won..with---' message
-            MoVarsAndStartup.ShowScoresTricks(MoVarsAndStartup.WH.HandP)
-            MessageBox.Show(My.Settings.Pname & " won the last trick and receives the last Stock Card which is " & MoVarsAndStartup.Cards(P).DisplayName & _
+        If PlayingFirst = WH.HandP Then
+            ScoreLastTrick(0) = 10    'satisfy 'You won..with---' message
+            ShowScoresTricks(WH.HandP)
+            MessageBox.Show(My.Settings.Pname & " won the last trick and receives the last Stock Card which is " & Cards(P).DisplayName & _
                             " scoring 10 points for the win.", "Won last trick", _
             MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
-            MoVarsAndStartup.Cards(P).Where = MoVarsAndStartup.WH.HandP
-            MoVarsAndStartup.WhichSortP()
-            MoVarsAndStartup.Cards(MoVarsAndStartup.UpCard).Where = MoVarsAndStartup.WH.HandR
-            MoVarsAndStartup.SortR()
+            Cards(P).Where = WH.HandP
+            WhichSortP()
+            Cards(UpCard).Where = WH.HandR
+            SortR()
         Else
-            MoVarsAndStartup.ScoreLastTrick(1) = 10
-            MoVarsAndStartup.ShowScoresTricks(MoVarsAndStartup.WH.HandR)
-            MessageBox.Show(My.Settings.Rname & " won the last trick and receives the last Stock Card which is " & MoVarsAndStartup.Cards(P).DisplayName & _
+            ScoreLastTrick(1) = 10
+            ShowScoresTricks(WH.HandR)
+            MessageBox.Show(My.Settings.Rname & " won the last trick and receives the last Stock Card which is " & Cards(P).DisplayName & _
                             " scoring 10 points for the win.", "Lost last trick", _
             MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
-            MoVarsAndStartup.Cards(P).Where = MoVarsAndStartup.WH.HandR
-            MoVarsAndStartup.SortR()
-            MoVarsAndStartup.Cards(MoVarsAndStartup.UpCard).Where = MoVarsAndStartup.WH.HandP
-            MoVarsAndStartup.WhichSortP()
+            Cards(P).Where = WH.HandR
+            SortR()
+            Cards(UpCard).Where = WH.HandP
+            WhichSortP()
         End If
 
         ' Only Melded is cleared for round 2. Per-meld flags such as MarriageW, NoMarriage and
         ' NoFours keep their values.
         For L = 1 To 48
-            MoVarsAndStartup.Cards(L).Melded = False
+            Cards(L).Melded = False
         Next L
-        MoVarsAndStartup.SortR()
-        MoVarsAndStartup.WhichSortP()
+        SortR()
+        WhichSortP()
         ' The winner of the last trick leads round 2. PlayersTurn is True only when that winner is
         ' the player.
-        If MoVarsAndStartup.PlayingFirst = MoVarsAndStartup.WH.HandP Then
-            MoVarsAndStartup.PlayersTurn = True
-            MoVarsAndStartup.PlayingFirst = MoVarsAndStartup.WH.HandP
+        If PlayingFirst = WH.HandP Then
+            PlayersTurn = True
+            PlayingFirst = WH.HandP
         Else
-            MoVarsAndStartup.PlayersTurn = False
-            MoVarsAndStartup.PlayingFirst = MoVarsAndStartup.WH.HandR
+            PlayersTurn = False
+            PlayingFirst = WH.HandR
         End If
 
         'Ready for Round 2
-        MoVarsAndStartup.RoundOne = False
-        MoVarsAndStartup.RoundTwo = True
+        RoundOne = False
+        RoundTwo = True
         ToolStripRoundNo.Text = "Round 2"
         EventsList.RTBEvents.Clear()
         MessageBox.Show(My.Settings.Pname & " you are now on Round Two and must follow suit or play a Trump should you have one and cannot follow suit", _
@@ -194,8 +194,8 @@ Partial Public Class Table
 
         Lp = 0
         For I = 1 To 48
-            If MoVarsAndStartup.Cards(I).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(I).Rank = MoVarsAndStartup.Ranks.Nine Then
+            If Cards(I).Where = WH.HandR Then
+                If Cards(I).Rank = Ranks.Nine Then
                     Lp = I
                     Return Lp
                 End If
@@ -203,8 +203,8 @@ Partial Public Class Table
         Next I
 
         For M = 1 To 48
-            If MoVarsAndStartup.Cards(M).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(M).Rank = MoVarsAndStartup.Ranks.Jack Then
+            If Cards(M).Where = WH.HandR Then
+                If Cards(M).Rank = Ranks.Jack Then
                     Lp = M
                     Return Lp
                 End If
@@ -212,8 +212,8 @@ Partial Public Class Table
         Next M
 
         For J = 1 To 48
-            If MoVarsAndStartup.Cards(J).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(J).Rank = MoVarsAndStartup.Ranks.Queen Then
+            If Cards(J).Where = WH.HandR Then
+                If Cards(J).Rank = Ranks.Queen Then
                     Lp = J
                     Return Lp
                 End If
@@ -221,8 +221,8 @@ Partial Public Class Table
         Next J
 
         For K = 1 To 48
-            If MoVarsAndStartup.Cards(K).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(K).Rank = MoVarsAndStartup.Ranks.King Then
+            If Cards(K).Where = WH.HandR Then
+                If Cards(K).Rank = Ranks.King Then
                     Lp = K
                     Return Lp
                 End If
@@ -230,8 +230,8 @@ Partial Public Class Table
         Next K
 
         For Q = 1 To 48
-            If MoVarsAndStartup.Cards(Q).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(Q).Rank = MoVarsAndStartup.Ranks.Ten Then
+            If Cards(Q).Where = WH.HandR Then
+                If Cards(Q).Rank = Ranks.Ten Then
                     Lp = Q
                     Return Lp
                 End If
@@ -239,8 +239,8 @@ Partial Public Class Table
         Next Q
 
         For A = 1 To 48
-            If MoVarsAndStartup.Cards(A).Where = MoVarsAndStartup.WH.HandR Then
-                If MoVarsAndStartup.Cards(A).Rank = MoVarsAndStartup.Ranks.Ace Then
+            If Cards(A).Where = WH.HandR Then
+                If Cards(A).Rank = Ranks.Ace Then
                     Lp = A
                     Exit For
                 End If

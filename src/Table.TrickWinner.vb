@@ -9,7 +9,7 @@ Partial Public Class Table
         Ans = MeldDixW()
         If Ans = True Then Exit Sub
 
-        Ans = MoVarsAndStartup.MakeRunW()
+        Ans = MakeRunW()
         If Ans = True Then Exit Sub
 
         Ans = MakeSingleBZW()
@@ -20,28 +20,28 @@ Partial Public Class Table
 
         ' Marriages are tried in the fixed suit order Diamonds, Clubs, Hearts, Spades. If two
         ' marriages are available, the one in the earlier suit is melded first.
-        Ans = MakeMarriageW(MoVarsAndStartup.Suits.Diamonds)
+        Ans = MakeMarriageW(Suits.Diamonds)
         If Ans = True Then Exit Sub
 
-        Ans = MakeMarriageW(MoVarsAndStartup.Suits.Clubs)
+        Ans = MakeMarriageW(Suits.Clubs)
         If Ans = True Then Exit Sub
 
-        Ans = MakeMarriageW(MoVarsAndStartup.Suits.Hearts)
+        Ans = MakeMarriageW(Suits.Hearts)
         If Ans = True Then Exit Sub
 
-        Ans = MakeMarriageW(MoVarsAndStartup.Suits.Spades)
+        Ans = MakeMarriageW(Suits.Spades)
         If Ans = True Then Exit Sub
 
-        Ans = HasFourW(MoVarsAndStartup.Ranks.Ace)
+        Ans = HasFourW(Ranks.Ace)
         If Ans = True Then Exit Sub
 
-        Ans = HasFourW(MoVarsAndStartup.Ranks.King)
+        Ans = HasFourW(Ranks.King)
         If Ans = True Then Exit Sub
 
-        Ans = HasFourW(MoVarsAndStartup.Ranks.Queen)
+        Ans = HasFourW(Ranks.Queen)
         If Ans = True Then Exit Sub
 
-        Ans = HasFourW(MoVarsAndStartup.Ranks.Jack)
+        Ans = HasFourW(Ranks.Jack)
         If Ans = True Then Exit Sub
 
     End Sub
@@ -53,22 +53,22 @@ Partial Public Class Table
     Private Sub WhoWonTrick()
         Dim Trickscores As Integer
 
-        If MoVarsAndStartup.GameStarted = False Then Exit Sub
+        If GameStarted = False Then Exit Sub
 
         Trickscores = 0
-        If CheckWinner() = MoVarsAndStartup.WH.HandP Then
+        If CheckWinner() = WH.HandP Then
             Trickscores = GetTrickScores()
             ' ScoreLastTrick(0) holds the player's trick points and (1) the computer's. Each is
             ' set to 0 again once it has been shown.
-            MoVarsAndStartup.ScoreLastTrick(0) = CInt(Trickscores)
-            MoVarsAndStartup.ShowScoresTricks(MoVarsAndStartup.WH.HandP)
-            MoVarsAndStartup.UpdateStatus(My.Settings.Pname & " won trick with points " & CStr(MoVarsAndStartup.ScoreLastTrick(0)), 1)
-            MoVarsAndStartup.UpdateStatus("========", 1)
-            MoVarsAndStartup.PlayingFirst = MoVarsAndStartup.WH.HandP
-            MoveWinCards(MoVarsAndStartup.WH.HandP)
-            MoVarsAndStartup.ScoreLastTrick(0) = 0
+            ScoreLastTrick(0) = CInt(Trickscores)
+            ShowScoresTricks(WH.HandP)
+            UpdateStatus(My.Settings.Pname & " won trick with points " & CStr(ScoreLastTrick(0)), 1)
+            UpdateStatus("========", 1)
+            PlayingFirst = WH.HandP
+            MoveWinCards(WH.HandP)
+            ScoreLastTrick(0) = 0
 
-            MoVarsAndStartup.PlayerMelding = True
+            PlayerMelding = True
 
             'Set up form for melding
             MeldDeclarations.ShowDialog()
@@ -77,25 +77,25 @@ Partial Public Class Table
             ' DoEvents until PlayerMelding becomes False.
             Do
                 Application.DoEvents()
-            Loop While MoVarsAndStartup.PlayerMelding = True
+            Loop While PlayerMelding = True
 
         Else
             Trickscores = GetTrickScores()
-            MoVarsAndStartup.ScoreLastTrick(1) = CInt(Trickscores)
-            MoVarsAndStartup.ShowScoresTricks(MoVarsAndStartup.WH.HandR)
-            MoVarsAndStartup.UpdateStatus(My.Settings.Rname & " won trick with points " & CStr(MoVarsAndStartup.ScoreLastTrick(1)), 1)
-            MoVarsAndStartup.UpdateStatus("========", 1)
-            MoVarsAndStartup.PlayingFirst = MoVarsAndStartup.WH.HandR
-            MoveWinCards(MoVarsAndStartup.WH.HandR)
-            MoVarsAndStartup.ScoreLastTrick(1) = 0
-            MoVarsAndStartup.PlayersTurn = False
+            ScoreLastTrick(1) = CInt(Trickscores)
+            ShowScoresTricks(WH.HandR)
+            UpdateStatus(My.Settings.Rname & " won trick with points " & CStr(ScoreLastTrick(1)), 1)
+            UpdateStatus("========", 1)
+            PlayingFirst = WH.HandR
+            MoveWinCards(WH.HandR)
+            ScoreLastTrick(1) = 0
+            PlayersTurn = False
             ' The computer makes no meld after the twelfth trick.
-            If MoVarsAndStartup.NumTricks <> 12 Then
-                MoVarsAndStartup.PauseIt()
+            If NumTricks <> 12 Then
+                PauseIt()
                 MakeMeldWinston()
             End If
         End If
 
-        MoVarsAndStartup.DelayMS = My.Settings.Speed
+        DelayMS = My.Settings.Speed
     End Sub
 End Class
