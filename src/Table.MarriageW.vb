@@ -6,7 +6,7 @@ Partial Public Class Table
     Private Sub SortMarriageW()
         Dim Y As Short
         Dim Xd As Short
-        Dim I, J As Integer
+        Dim J As Integer
 
         Y = 140
         Xd = 60
@@ -18,13 +18,13 @@ Partial Public Class Table
                     TheCards(J).Left = Xd
                     TheCards(J).Top = Y
                     TheCards(J).BringToFront()
-                    Xd = CShort(Xd + 10)
+                    Xd = Xd + 10
                 End If
             End If
         Next J
 
         PlayCardSound()
-        DelayMS = CInt(My.Settings.Speed + 200)
+        DelayMS = My.Settings.Speed + 200
         PauseIt()
         DelayMS = My.Settings.Speed
     End Sub
@@ -35,7 +35,7 @@ Partial Public Class Table
     ''' flags changed, if either card is missing.
     ''' </summary>
     Private Function MakeMarriageW(ByVal TheSuit As Suits) As Boolean
-        Dim I, F, G As Integer
+        Dim I, F As Integer
         Dim K, L As Integer
         Dim Ans As Boolean
 

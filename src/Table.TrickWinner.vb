@@ -51,18 +51,14 @@ Partial Public Class Table
     ''' nothing before the game has started.
     ''' </summary>
     Private Sub WhoWonTrick()
-        Dim Trickscores As Integer
-
         If GameStarted = False Then Exit Sub
 
-        Trickscores = 0
         If CheckWinner() = WH.HandP Then
-            Trickscores = GetTrickScores()
             ' ScoreLastTrick(0) holds the player's trick points and (1) the computer's. Each is
             ' set to 0 again once it has been shown.
-            ScoreLastTrick(0) = CInt(Trickscores)
+            ScoreLastTrick(0) = GetTrickScores()
             ShowScoresTricks(WH.HandP)
-            UpdateStatus(My.Settings.Pname & " won trick with points " & CStr(ScoreLastTrick(0)), 1)
+            UpdateStatus(My.Settings.Pname & " won trick with points " & ScoreLastTrick(0), 1)
             UpdateStatus("========", 1)
             PlayingFirst = WH.HandP
             MoveWinCards(WH.HandP)
@@ -80,10 +76,9 @@ Partial Public Class Table
             Loop While PlayerMelding = True
 
         Else
-            Trickscores = GetTrickScores()
-            ScoreLastTrick(1) = CInt(Trickscores)
+            ScoreLastTrick(1) = GetTrickScores()
             ShowScoresTricks(WH.HandR)
-            UpdateStatus(My.Settings.Rname & " won trick with points " & CStr(ScoreLastTrick(1)), 1)
+            UpdateStatus(My.Settings.Rname & " won trick with points " & ScoreLastTrick(1), 1)
             UpdateStatus("========", 1)
             PlayingFirst = WH.HandR
             MoveWinCards(WH.HandR)

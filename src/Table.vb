@@ -27,9 +27,9 @@ StartAgain:
         Return 0
     End Function
 #End Region
-#Region "ToolStrip c3"
+#Region "ToolStrip"
     Private Sub ShowStatisticsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowStatisticsToolStripMenuItem.Click
-        MessageBox.Show(My.Settings.Pname & " you have won " & CStr(My.Settings.NGWP) & " games, against " & My.Settings.Rname & " who has won " & CStr(My.Settings.NGWR) & " games ", "Game Stats.", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button3)
+        MessageBox.Show(My.Settings.Pname & " you have won " & My.Settings.NGWP & " games, against " & My.Settings.Rname & " who has won " & My.Settings.NGWR & " games ", "Game Stats.", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button3)
     End Sub
 
     Private Sub EraseStatisticsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EraseStatisticsToolStripMenuItem.Click
@@ -88,7 +88,7 @@ StartAgain:
         If My.Settings.Speed = 250 Then Options.RadioButtonMedium.Checked = True
         If My.Settings.Speed = 500 Then Options.RadioButtonSlow.Checked = True
         If My.Settings.Speed = 50 Then Options.RadioButtonFast.Checked = True
-        DelayMS = CInt(My.Settings.Speed)
+        DelayMS = My.Settings.Speed
         Dummy.Image = My.Resources.Back3
         ' Update paints the card back now rather than at the next paint message.
         Dummy.Update()
@@ -128,7 +128,7 @@ StartAgain:
         GameStarted = False
         ToolStripTarget.Text = "Target Score:- " & My.Settings.TargetScore
         DealCards()
-        DelayMS = CInt(My.Settings.Speed)
+        DelayMS = My.Settings.Speed
     End Sub
     Private Sub ViewCardsPlayedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewCardsPlayedToolStripMenuItem.Click
         EventsList.ShowDialog()
