@@ -1,26 +1,26 @@
 Partial Class Table
     ''' <summary>
-    ''' Lays out the computer's four-of-a-kind cards face up in one overlapping row. QH is the x
-    ''' position, starting at 470, and JC the y position, 27. Cards are grouped Jacks, Queens,
+    ''' Lays out the computer's four-of-a-kind cards face up in one overlapping row. X is the x
+    ''' position, starting at 470, and Y the y position, 27. Cards are grouped Jacks, Queens,
     ''' Kings, Aces, 5 pixels apart. With all four sets melded, the sixteenth card sits at x = 470 +
     ''' 15 * 5 = 545.
     ''' </summary>
     Private Sub SortFoursW()
-        Dim JC, QH, KC, [AS] As Short
+        Dim X, Y As Short
         Dim I, J, S, D As Integer
 
-        JC = 27
-        QH = 470
+        Y = 27
+        X = 470
         DelayMS = My.Settings.Speed
 
         For S = 1 To 48
             If Cards(S).Where = WH.HandR Then
                 If Cards(S).JacksW = True Then
-                    TheCards(S).Location = New Point(QH, JC)
+                    TheCards(S).Location = New Point(X, Y)
                     TheCards(S).Image = Cards(S).CardImage
                     TheCards(S).Visible = True
                     TheCards(S).BringToFront()
-                    QH = CShort(QH + 5)
+                    X = X + 5
                 End If
             End If
         Next S
@@ -28,11 +28,11 @@ Partial Class Table
         For I = 1 To 48
             If Cards(I).Where = WH.HandR Then
                 If Cards(I).QueensW = True Then
-                    TheCards(I).Location = New Point(QH, JC)
+                    TheCards(I).Location = New Point(X, Y)
                     TheCards(I).Image = Cards(I).CardImage
                     TheCards(I).Visible = True
                     TheCards(I).BringToFront()
-                    QH = CShort(QH + 5)
+                    X = X + 5
                 End If
             End If
         Next I
@@ -40,11 +40,11 @@ Partial Class Table
         For J = 1 To 48
             If Cards(J).Where = WH.HandR Then
                 If Cards(J).KingsW = True Then
-                    TheCards(J).Location = New Point(QH, JC)
+                    TheCards(J).Location = New Point(X, Y)
                     TheCards(J).Image = Cards(J).CardImage
                     TheCards(J).Visible = True
                     TheCards(J).BringToFront()
-                    QH = CShort(QH + 5)
+                    X = X + 5
                 End If
             End If
         Next J
@@ -52,11 +52,11 @@ Partial Class Table
         For D = 0 To 48
             If Cards(D).Where = WH.HandR Then
                 If Cards(D).AcesW = True Then
-                    TheCards(D).Location = New Point(QH, JC)
+                    TheCards(D).Location = New Point(X, Y)
                     TheCards(D).Image = Cards(D).CardImage
                     TheCards(D).Visible = True
                     TheCards(D).BringToFront()
-                    QH = CShort(QH + 5)
+                    X = X + 5
                 End If
             End If
         Next D
@@ -77,7 +77,7 @@ Partial Class Table
         Dim N, F, G, H, J, L As Byte
         Dim M, B, K, V As Integer
 
-        DelayMS = CInt(My.Settings.Speed + 250)
+        DelayMS = My.Settings.Speed + 250
 
         For N = 1 To 4
             TheFours(N) = 0
@@ -89,7 +89,7 @@ Partial Class Table
                 ' still be False. Any other copy of that card stays unflagged.
                 If Cards(M).Rank = TheValue And Cards(M).NoFours = False And _
                     Cards(M).TheSuit = Suits.Diamonds Then
-                    TheFours(1) = CShort(M)
+                    TheFours(1) = M
                     Exit For
                 End If
             End If
@@ -99,7 +99,7 @@ Partial Class Table
             If Cards(B).Where = WH.HandR Then
                 If Cards(B).Rank = TheValue And Cards(B).NoFours = False And _
                     Cards(B).TheSuit = Suits.Clubs Then
-                    TheFours(2) = CShort(B)
+                    TheFours(2) = B
                     Exit For
                 End If
             End If
@@ -109,7 +109,7 @@ Partial Class Table
             If Cards(K).Where = WH.HandR Then
                 If Cards(K).Rank = TheValue And Cards(K).NoFours = False And _
                     Cards(K).TheSuit = Suits.Hearts Then
-                    TheFours(3) = CShort(K)
+                    TheFours(3) = K
                     Exit For
                 End If
             End If
@@ -119,7 +119,7 @@ Partial Class Table
             If Cards(V).Where = WH.HandR Then
                 If Cards(V).Rank = TheValue And Cards(V).NoFours = False And _
                     Cards(V).TheSuit = Suits.Spades Then
-                    TheFours(4) = CShort(V)
+                    TheFours(4) = V
                     Exit For
                 End If
             End If
@@ -129,8 +129,7 @@ Partial Class Table
         ' attempt leaves the hand unchanged.
         For F = 1 To 4
             If TheFours(F) = 0 Then
-                Ans = False
-                Return Ans
+                Return False
             End If
         Next F
 
