@@ -5,13 +5,13 @@ Partial Public Class Table
     ''' </summary>
     Private Sub TakeCard(ByVal Who As WH)
 
-        DelayMS = CInt(My.Settings.Speed + 500)
+        DelayMS = My.Settings.Speed + 500
 
         Dim X As Integer
         X = GetSingleCard()
 
         NumStock = NumStock - 1
-        LblStock.Text = "Stock: " & CStr(NumStock)
+        LblStock.Text = "Stock: " & NumStock
 
         Select Case Who
             Case WH.HandR
@@ -59,7 +59,7 @@ Partial Public Class Table
             ' NumTricks is raised before the trick is played, so it already equals 12 during the
             ' twelfth trick. WhoWonTrick tests that value to skip the computer's meld.
             NumTricks += 1
-            ToolStripTricksPlayed.Text = "Tricks " & CStr(NumTricks)
+            ToolStripTricksPlayed.Text = "Tricks " & NumTricks
             If PlayingFirst = WH.HandP Then
                 ToolStripGenInfo.Text = My.Settings.Pname & " please click card you wish to play."
                 PlayersTurn = True 'Player plays first card
@@ -118,7 +118,7 @@ Partial Public Class Table
         'The other cards remaining not played should be sorted for the other player
         'The variables are reset for round 2.
 
-        Dim I, J, P, B, L As Integer
+        Dim P, B, L As Integer
         'Find the last Stock card
         P = 0
         ' Turns every card still in the Deck face up. P ends as the highest index among them and
@@ -190,64 +190,57 @@ Partial Public Class Table
     ''' in that order and taking the first match by index. It gives 0 only for an empty hand.
     ''' </summary>
     Private Function LowestCardHandW() As Integer
-        Dim I, M, J, Q, K, A, Lp As Integer
+        Dim I As Integer
 
-        Lp = 0
         For I = 1 To 48
             If Cards(I).Where = WH.HandR Then
                 If Cards(I).Rank = Ranks.Nine Then
-                    Lp = I
-                    Return Lp
+                    Return I
                 End If
             End If
         Next I
 
-        For M = 1 To 48
-            If Cards(M).Where = WH.HandR Then
-                If Cards(M).Rank = Ranks.Jack Then
-                    Lp = M
-                    Return Lp
+        For I = 1 To 48
+            If Cards(I).Where = WH.HandR Then
+                If Cards(I).Rank = Ranks.Jack Then
+                    Return I
                 End If
             End If
-        Next M
+        Next I
 
-        For J = 1 To 48
-            If Cards(J).Where = WH.HandR Then
-                If Cards(J).Rank = Ranks.Queen Then
-                    Lp = J
-                    Return Lp
+        For I = 1 To 48
+            If Cards(I).Where = WH.HandR Then
+                If Cards(I).Rank = Ranks.Queen Then
+                    Return I
                 End If
             End If
-        Next J
+        Next I
 
-        For K = 1 To 48
-            If Cards(K).Where = WH.HandR Then
-                If Cards(K).Rank = Ranks.King Then
-                    Lp = K
-                    Return Lp
+        For I = 1 To 48
+            If Cards(I).Where = WH.HandR Then
+                If Cards(I).Rank = Ranks.King Then
+                    Return I
                 End If
             End If
-        Next K
+        Next I
 
-        For Q = 1 To 48
-            If Cards(Q).Where = WH.HandR Then
-                If Cards(Q).Rank = Ranks.Ten Then
-                    Lp = Q
-                    Return Lp
+        For I = 1 To 48
+            If Cards(I).Where = WH.HandR Then
+                If Cards(I).Rank = Ranks.Ten Then
+                    Return I
                 End If
             End If
-        Next Q
+        Next I
 
-        For A = 1 To 48
-            If Cards(A).Where = WH.HandR Then
-                If Cards(A).Rank = Ranks.Ace Then
-                    Lp = A
-                    Exit For
+        For I = 1 To 48
+            If Cards(I).Where = WH.HandR Then
+                If Cards(I).Rank = Ranks.Ace Then
+                    Return I
                 End If
             End If
-        Next A
+        Next I
 
-        Return Lp
+        Return 0
     End Function
 
 End Class

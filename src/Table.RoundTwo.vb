@@ -8,72 +8,61 @@ Partial Public Class Table
     ''' returns 0 when the computer holds no card of the suit.
     ''' </summary>
     Private Function LowestCardHandSuitW(ByVal WhichSuit As Suits) As Integer
-        Dim Temp As Integer = 0
-        Dim LCH1 As Integer
-        Dim LCH2 As Integer
-        Dim LCH3 As Integer
-        Dim LCH4 As Integer
+        Dim I As Integer
         'low to high is 9 ->A
         'First find 9's.
-        For LCH1 = 1 To 48
-            If Cards(LCH1).Where = WH.HandR And Cards(LCH1).TheSuit = WhichSuit Then
-                If Cards(LCH1).Rank = Ranks.Nine Then
-                    Temp = LCH1
-                    GoTo VLowestCardHSHand
+        For I = 1 To 48
+            If Cards(I).Where = WH.HandR And Cards(I).TheSuit = WhichSuit Then
+                If Cards(I).Rank = Ranks.Nine Then
+                    Return I
                 End If
             End If
         Next
 
         'Then find Jacks.
-        For LCH1 = 1 To 48
-            If Cards(LCH1).Where = WH.HandR And Cards(LCH1).TheSuit = WhichSuit Then
-                If Cards(LCH1).Rank = Ranks.Jack Then
-                    Temp = LCH1
-                    GoTo VLowestCardHSHand
+        For I = 1 To 48
+            If Cards(I).Where = WH.HandR And Cards(I).TheSuit = WhichSuit Then
+                If Cards(I).Rank = Ranks.Jack Then
+                    Return I
                 End If
             End If
         Next
 
         'Then find Queens.
-        For LCH2 = 1 To 48
-            If Cards(LCH2).Where = WH.HandR And Cards(LCH2).TheSuit = WhichSuit Then
-                If Cards(LCH2).Rank = Ranks.Queen Then
-                    Temp = LCH2
-                    GoTo VLowestCardHSHand
+        For I = 1 To 48
+            If Cards(I).Where = WH.HandR And Cards(I).TheSuit = WhichSuit Then
+                If Cards(I).Rank = Ranks.Queen Then
+                    Return I
                 End If
             End If
         Next
         'Then find Kings.
-        For LCH3 = 1 To 48
-            If Cards(LCH3).Where = WH.HandR And Cards(LCH3).TheSuit = WhichSuit Then
-                If Cards(LCH3).Rank = Ranks.King Then
-                    Temp = LCH3
-                    GoTo VLowestCardHSHand
+        For I = 1 To 48
+            If Cards(I).Where = WH.HandR And Cards(I).TheSuit = WhichSuit Then
+                If Cards(I).Rank = Ranks.King Then
+                    Return I
                 End If
             End If
         Next
         'Then find Tens.
-        For LCH3 = 1 To 48
-            If Cards(LCH3).Where = WH.HandR And Cards(LCH3).TheSuit = WhichSuit Then
-                If Cards(LCH3).Rank = Ranks.Ten Then
-                    Temp = LCH3
-                    GoTo VLowestCardHSHand
+        For I = 1 To 48
+            If Cards(I).Where = WH.HandR And Cards(I).TheSuit = WhichSuit Then
+                If Cards(I).Rank = Ranks.Ten Then
+                    Return I
                 End If
             End If
         Next
 
         'Then find Aces.
-        For LCH4 = 1 To 48
-            If Cards(LCH4).Where = WH.HandR And Cards(LCH4).TheSuit = WhichSuit Then
-                If Cards(LCH4).Rank = Ranks.Ace Then
-                    Temp = LCH4
-                    GoTo VLowestCardHSHand
+        For I = 1 To 48
+            If Cards(I).Where = WH.HandR And Cards(I).TheSuit = WhichSuit Then
+                If Cards(I).Rank = Ranks.Ace Then
+                    Return I
                 End If
             End If
         Next
 
-VLowestCardHSHand:
-        Return Temp
+        Return 0
 
     End Function
 
@@ -87,7 +76,6 @@ VLowestCardHSHand:
     Private Function FindCardPlay2ndRndC() As Integer
         Dim Temp As Integer = 0
         Dim i As Integer
-        Dim e As Short = 0
         Dim j As Integer
         Dim p As Integer
         If PlayingFirst = WH.HandR Then
@@ -95,16 +83,14 @@ VLowestCardHSHand:
                 '??can I play the ace of trump??
                 If Cards(i).Where = WH.HandR Then
                     If Cards(i).Rank = Ranks.Ace And Cards(i).TheSuit = Trumps Then
-                        Temp = i
-                        GoTo find2C
+                        Return i
                     End If
                 End If
             Next
             For i = 1 To 48
                 If Cards(i).Where = WH.HandR Then
                     If Cards(i).Rank = Ranks.Ace Then
-                        Temp = i
-                        GoTo find2C
+                        Return i
                     End If
                 End If
             Next
@@ -115,8 +101,7 @@ VLowestCardHSHand:
                         'make sure that they are NOT the first or second card 10 of diamonds
                         'keep 10 of diamonds for meld
                         If Not Cards(1).Where = WH.HandP And Not Cards(2).Where = WH.HandP Then
-                            Temp = i
-                            GoTo find2C
+                            Return i
                         End If
                     End If
                 End If
@@ -128,8 +113,7 @@ VLowestCardHSHand:
                         'make sure that they are NOT the first or second card 10 of clubs
                         'keep 10 of clubs for meld
                         If Not Cards(13).Where = WH.HandP And Not Cards(14).Where = WH.HandP Then
-                            Temp = i
-                            GoTo find2C
+                            Return i
                         End If
                     End If
                 End If
@@ -141,8 +125,7 @@ VLowestCardHSHand:
                         'make sure that they are NOT the first or second card 10 of hearts
                         'keep 10 of hearts for meld
                         If Not Cards(25).Where = WH.HandP And Not Cards(26).Where = WH.HandP Then
-                            Temp = i
-                            GoTo find2C
+                            Return i
                         End If
                     End If
                 End If
@@ -154,8 +137,7 @@ VLowestCardHSHand:
                         'make sure that they are NOT the first or second card 10 of spades
                         'keep 10 of spades for meld
                         If Not Cards(37).Where = WH.HandP And Not Cards(38).Where = WH.HandP Then
-                            Temp = i
-                            GoTo find2C
+                            Return i
                         End If
                     End If
                 End If
@@ -172,8 +154,7 @@ VLowestCardHSHand:
                             ' Ranks are compared by enum value, and the first matching card by
                             ' index is taken, not the lowest card that beats StartCard.
                             If Cards(j).Rank > Cards(StartCard).Rank Then
-                                Temp = j
-                                GoTo find2C
+                                Return j
                             End If
                         End If
                     End If
@@ -188,8 +169,7 @@ VLowestCardHSHand:
                         If Cards(p).Where = WH.HandR Then
                             If Cards(p).TheSuit = Trumps Then
                                 'if we have a trump play the first trump card found
-                                Temp = p
-                                GoTo find2C
+                                Return p
                             End If
                         End If
                     Next
@@ -201,9 +181,7 @@ VLowestCardHSHand:
             End If
 
         End If
-VLowestCardFind:
         Return Temp
-find2C: Return Temp
     End Function
 
 
