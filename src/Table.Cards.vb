@@ -458,12 +458,12 @@ Partial Public Class Table
     ''' <summary>
     ''' Returns the lowest-numbered ace of trumps in the computer's hand, or 0.
     ''' </summary>
-    Private Function CheckAcesNotTrumpsHandW() As Integer
-        CheckAcesNotTrumpsHandW = 0
+    Private Function CheckAceOfTrumpsHandW() As Integer
+        CheckAceOfTrumpsHandW = 0
         For count = 1 To 48
             If Cards(count).Where = WH.HandR Then
                 If Cards(count).Rank = Ranks.Ace And Cards(count).TheSuit = Trumps Then
-                    CheckAcesNotTrumpsHandW = count
+                    CheckAceOfTrumpsHandW = count
                     Exit For
                 End If
             End If
