@@ -140,7 +140,7 @@ Partial Public Class Table
         ' In round two, as in round one, only a card in the player's hand is played. The leader may
         ' play any of them. The follower must follow suit, or else trump if able.
         If RoundTwo And Cards(tagid).Where = WH.HandP Then 'What round is it
-            If PlayingFirst = WH.HandP And Cards(tagid).Where = WH.HandP Then   'Has player already won the toss,if so
+            If PlayingFirst = WH.HandP Then   'Has player already won the toss,if so
                 ' playing first, play any card
                 StartCard = tagid
                 StartSuit = Cards(StartCard).TheSuit
